@@ -1,0 +1,4 @@
+Partial Class frmConvChnl
+    Inherits System.Windows.Forms.Form
+
+End Class
