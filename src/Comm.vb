@@ -87,7 +87,7 @@ Module Comm
         PingRadio = False
         InBoot = False 'assume radio is good
 
-        Timeout = Timer
+        Timeout = DateAndTime.Timer
         Do
             If Not SendChar("?", 2, 1, Echo) Then
                 If frmMain.lblComStatus.Text = "Dis-Connected" Then
@@ -98,7 +98,7 @@ Module Comm
                     frmMain.Refresh()
                     ' The timeout restarts after the message box, so time spent reading it does
                     ' not use up the 4 seconds.
-                    Timeout = Timer
+                    Timeout = DateAndTime.Timer
                     Errcnt += 1
                 End If
             End If
@@ -112,7 +112,7 @@ Module Comm
                 tries = 0
                 Errcnt = 0
             End If
-        Loop Until Errcnt = 4 Or tries = 4 Or Timer >= Timeout + 4
+        Loop Until Errcnt = 4 Or tries = 4 Or DateAndTime.Timer >= Timeout + 4
 
         If tries = 4 Then           'Radio is Good
             SendChar(" ", 2, 1, Echo)
@@ -1103,11 +1103,11 @@ Check_Port:
         ' one.
         frmMain.SerialPort1.DiscardOutBuffer()
         frmMain.SerialPort1.Write(Out)
-        otimer = Timer()
+        otimer = DateAndTime.Timer()
         ' Polls until count bytes are waiting or waittime seconds pass.
         Do
             ncnt = frmMain.SerialPort1.BytesToRead()
-            ctimer = Timer()
+            ctimer = DateAndTime.Timer()
         Loop Until ncnt >= count Or ctimer > otimer + waittime
         ncnt = frmMain.SerialPort1.BytesToRead()
         If ncnt = 0 And count <> 0 Then
@@ -1159,11 +1159,11 @@ Check_Port:
         frmMain.SerialPort1.DiscardOutBuffer()
         frmMain.SerialPort1.Write(Out)
         Application.DoEvents()
-        otimer = Timer()
+        otimer = DateAndTime.Timer()
         Do
             Application.DoEvents()
             ncnt = frmMain.SerialPort1.BytesToRead()
-            ctimer = Timer()
+            ctimer = DateAndTime.Timer()
             If ncnt <> 0 Then
                 ReDim bytebuf(ncnt)
                 frmMain.SerialPort1.Read(bytebuf, 0, ncnt)
@@ -1222,10 +1222,10 @@ Check_Port:
         frmMain.SerialPort1.DiscardOutBuffer()
         frmMain.SerialPort1.Write(Out)
         Application.DoEvents()
-        otimer = Timer()
+        otimer = DateAndTime.Timer()
         Do
             ncnt = frmMain.SerialPort1.BytesToRead()
-            ctimer = Timer()
+            ctimer = DateAndTime.Timer()
             If ncnt <> 0 Then
                 ReDim bytebuf(ncnt)
                 frmMain.SerialPort1.Read(bytebuf, 0, ncnt)
@@ -1266,7 +1266,7 @@ Check_Port:
         frmMain.SerialPort1.DiscardInBuffer()
         frmMain.SerialPort1.DiscardOutBuffer()
         frmMain.SerialPort1.Write(Out)
-        otimer = Timer()
+        otimer = DateAndTime.Timer()
         Do
             numread = frmMain.SerialPort1.BytesToRead()
             ReDim bytebuf(numread)
@@ -1277,7 +1277,7 @@ Check_Port:
             For indx = 1 To numread
                 Echo = Echo & Chr(bytebuf(indx))
             Next
-            ctimer = Timer()
+            ctimer = DateAndTime.Timer()
         Loop Until InStr(Echo, ChkCHR) <> 0 Or ctimer > otimer + waittime
         Rsp = Echo
         Exit Sub
@@ -1342,7 +1342,7 @@ ComPortCheck:
         Dim accepted As String = ""
 
         ncnt = Len(Cmd)
-        timeout = Timer()
+        timeout = DateAndTime.Timer()
         ccnt = 1
         Do
             rchar = Mid(Cmd, ccnt, 1)
@@ -1355,8 +1355,8 @@ ComPortCheck:
             Else
                 Sleep(50)
             End If
-        Loop Until ccnt > ncnt Or Timer() >= timeout + 4
-        Debug.Print(ccnt & " " & ncnt & "  " & (Timer() - timeout))
+        Loop Until ccnt > ncnt Or DateAndTime.Timer() >= timeout + 4
+        Debug.Print(ccnt & " " & ncnt & "  " & (DateAndTime.Timer() - timeout))
         Echo = accepted
     End Sub 'SendCmd
 

@@ -8,6 +8,12 @@ Module Types
     Public Const Switch_On_When_Called As Short = 6
     Public Const Switch_On_When_Active_W_Turnoff As Short = 7
 
+    ' The tuning channel that SendInitRadio sets up.
+    Public Enum eChnls
+        Tx
+        Rx
+    End Enum
+
 #Region "Structure Declarations"
 
     '---- The t_Radio type contains the entire structure of the variables stored in the LM EEPROM
@@ -213,6 +219,7 @@ Module Types
 
     Structure t_PQCinfo
         Dim TwoToneEn As Boolean
+        Dim Sec_TwoToneEn As Boolean
         Dim AllCall As Boolean
         Dim GroupCall As Boolean
         Dim Decod_w_Subtone As Boolean

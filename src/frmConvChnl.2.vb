@@ -9,41 +9,6 @@ Imports System.Runtime.InteropServices
 Partial Friend Class frmConvChnl
     Inherits System.Windows.Forms.Form
 
-    Public ToolTip1 As System.Windows.Forms.ToolTip
-    Private SP As Int16 'SuperPort
-    Private MyLength As Integer
-    Private freqset As Byte
-    Dim Temp_RadioData As Types.t_Radio
-    Private j As Short
-
-    Public WithEvents cmbSquelch As System.Windows.Forms.ComboBox
-    Public WithEvents cmbRxFrqTable As System.Windows.Forms.ComboBox
-    Public WithEvents cmbRxScc As System.Windows.Forms.ComboBox
-    Public WithEvents chkQCDecodePol As System.Windows.Forms.CheckBox
-    Friend WithEvents rtbRxFreq As System.Windows.Forms.RichTextBox
-    Public WithEvents cmbTableSelection As System.Windows.Forms.ComboBox
-    Friend WithEvents rtbPriUnit As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbAllCall As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbGrpCall As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbDecodeAllCallDur As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbDecodeAllCallTone As System.Windows.Forms.RichTextBox
-    Public WithEvents cmbTwoToneTable As System.Windows.Forms.ComboBox
-    Friend WithEvents rbSelcall As System.Windows.Forms.RadioButton
-    Friend WithEvents rbDTMF As System.Windows.Forms.RadioButton
-    Friend WithEvents rb2Tone As System.Windows.Forms.RadioButton
-    Friend WithEvents chkWideband As System.Windows.Forms.CheckBox
-    Friend WithEvents rbNone As System.Windows.Forms.RadioButton
-    Friend WithEvents rtbDecode2ndDur As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbDecode1stDur As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbDecode1stTone As System.Windows.Forms.RichTextBox
-    Friend WithEvents rtbDecode2ndTone As System.Windows.Forms.RichTextBox
-    Public WithEvents chkAllCall As System.Windows.Forms.CheckBox
-    Public WithEvents chkGroupCall As System.Windows.Forms.CheckBox
-    Public WithEvents ChkDecod_w_SubtoneTurnOff As System.Windows.Forms.CheckBox
-    Friend WithEvents rtbResetTime As System.Windows.Forms.RichTextBox
-    Public WithEvents chkDecodeNoDeEmphisis As System.Windows.Forms.CheckBox
-
-
     Public Function LoadConvData() As Boolean
         'loads data from RadioData structure
         On Error GoTo ErrorRoutine
