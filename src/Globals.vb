@@ -21,7 +21,7 @@ Module Globals
 
     Public Enum KeyAscii_Enum
         BACKSPACE = 8
-        RETURN = 13
+        [RETURN] = 13
         ESCAPE = 27
     End Enum
 #End Region

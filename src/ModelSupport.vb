@@ -31,6 +31,8 @@ Module ModelSupport
         Dim MinRev As Single        'oldest firmware this program supports
         Dim MemMapId As Int16       'only map 46 may be written
         Dim VHF As Boolean
+        Dim NXDN As Boolean
+        Dim DMR As Boolean
         Dim MURS As Boolean
         Dim Narr3125 As Boolean     '3.125 kHz channel steps
         Dim Wideband As Boolean

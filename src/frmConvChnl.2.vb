@@ -49,8 +49,6 @@ Partial Friend Class frmConvChnl
 
         If WidebandEn Then
         End If
-        ' Byte 4 bit 6 holds decode polarity.
-        chkQCDecodePol.CheckState = IIf((Temp_RadioData.ChanStruct(SP, 4) And &H40), System.Windows.Forms.CheckState.Checked, System.Windows.Forms.CheckState.Unchecked)
         ' The low three bits give eight squelch settings, matching the -2 to 5 range in the
         ' tooltip.
         cmbSquelch.SelectedIndex = Temp_RadioData.ChanStruct(SP, 9) And &H7
@@ -78,7 +76,6 @@ Partial Friend Class frmConvChnl
             End If
             ' The two bytes form one 16-bit word. For example, &H15 and &H18 give &H1518 = 5400.
             rtbRxFreq.Text = Types.freqToStr((Temp_RadioData.ChanStruct(SP, 0) * 256I + Temp_RadioData.ChanStruct(SP, 1)), VHFmodel)
-            VHFmodel = True
         Else
             temp = CByte((Temp_RadioData.ChanStruct(SP, 8) And &H70) \ 15)
             If temp = 0 Then
@@ -142,6 +139,9 @@ Partial Friend Class frmConvChnl
 
 
         rtbRxFreq.SelectionAlignment = HorizontalAlignment.Center
+        ' Byte 4 bit 6 holds decode polarity. It is read after the table entry is selected, since
+        ' selecting one clears the box.
+        chkQCDecodePol.CheckState = IIf((Temp_RadioData.ChanStruct(SP, 4) And &H40), System.Windows.Forms.CheckState.Checked, System.Windows.Forms.CheckState.Unchecked)
         If (Temp_RadioData.ChanStruct(SP, 4) And &H80) Then
             ' Bit 7 marks a digital code. Its 9-bit value is bit 0 of byte 4 as the high bit plus
             ' byte 5. For example, &H81 and &H23 give 256 + 35 = 291.

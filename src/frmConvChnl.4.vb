@@ -49,6 +49,8 @@ Partial Friend Class frmConvChnl
 
 
             Case "rtbDecode1stDur", "rtbDecode2ndDur", "rtbDecode1stDur", "rtbDecode2ndDur", "rtbDecodeAllCallDur"
+                ' An empty box stays empty (CommitConvData then keeps the stored duration).
+                If sender.Text = "" Then Exit Select
                 ' Durations are kept in 1/32 second steps, so the entry snaps to the nearest step
                 ' and is shown to two places, e.g. 1.1 gives 35.2, which CInt makes 35, shown as
                 ' 1.09.
@@ -370,7 +372,7 @@ Partial Friend Class frmConvChnl
             rtbDecode1stTone.Text = Math.Round(Temp_RadioData.TwoToneTable(tablenum - 1).Tone1, 1)
             rtbDecode2ndTone.Text = Math.Round(Temp_RadioData.TwoToneTable(tablenum - 1).Tone2, 1)
             rtbDecode1stDur.Text = Math.Round(Temp_RadioData.TwoToneTable(tablenum - 1).Duration1 / 32, 2)
-            rtbDecode2ndDur.Text = Math.Round(Temp_RadioData.TwoToneTable(tablenum - 1).Duration1 / 32, 2)
+            rtbDecode2ndDur.Text = Math.Round(Temp_RadioData.TwoToneTable(tablenum - 1).Duration2 / 32, 2)
             pnlSecondaryTones.Enabled = False
         End If
 
@@ -385,5 +387,20 @@ Partial Friend Class frmConvChnl
 
     End Sub
 #End Region
+
+    Private Sub chkAllCall_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAllCall.CheckedChanged
+        ' The all call code (DTMF/Selcall) and the all call tone can be edited only while All Call
+        ' is checked. The duration box next to the tone serves Group Call as well.
+        pnlDTMF_All.Enabled = chkAllCall.Checked
+        rtbDecodeAllCallTone.Enabled = chkAllCall.Checked
+        rtbDecodeAllCallDur.Enabled = chkAllCall.Checked Or chkGroupCall.Checked
+    End Sub
+
+    Private Sub chkGroupCall_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkGroupCall.CheckedChanged
+        ' The group call code can be edited only while Group Call is checked; in 2-tone mode the
+        ' group call uses the all call duration.
+        pnlDTMF_Group.Enabled = chkGroupCall.Checked
+        rtbDecodeAllCallDur.Enabled = chkAllCall.Checked Or chkGroupCall.Checked
+    End Sub
 
 End Class

@@ -101,6 +101,22 @@ Partial Friend Class frmConvChnl
 
     End Sub
 
+    Private Sub cmbTableSelection_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbTableSelection.SelectedIndexChanged
+        ' While the form is filled, LoadConvData sets both lists itself.
+        If loading Then Exit Sub
+
+        ' Indexes 0 to 4 are table codes, and the table list is opened to choose an entry. Index 5
+        ' ("none", or the item after it once "none" is removed) keeps the frequency typed by hand,
+        ' so the table list goes back to manual entry and is disabled.
+        Select Case cmbTableSelection.SelectedIndex
+            Case 0 To 4
+                cmbRxFrqTable.Enabled = True
+            Case 5
+                cmbRxFrqTable.SelectedIndex = 0
+                cmbRxFrqTable.Enabled = False
+        End Select
+    End Sub
+
     Private Sub cmbRxScc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbRxScc.SelectedIndexChanged
         ' Polarity only applies to digital codes (index above 51). For tone codes the box is
         ' unchecked as well as disabled, so bit 64 is not set for them.
@@ -144,9 +160,9 @@ Partial Friend Class frmConvChnl
             Temp_RadioData.ChanStruct(SP, 2) = Temp_RadioData.ChanStruct(SP, 0)
             Temp_RadioData.ChanStruct(SP, 3) = Temp_RadioData.ChanStruct(SP, 1)
         Else
-            ' For manual entry, strToFreq's value divided by 256 goes to byte 0 and its low eight
-            ' bits to byte 1.
-            Temp_RadioData.ChanStruct(SP, 0) = strToFreq(Me.rtbRxFreq.Text) / 256 And &HFF
+            ' For manual entry, strToFreq's high eight bits go to byte 0 and its low eight bits to
+            ' byte 1.
+            Temp_RadioData.ChanStruct(SP, 0) = strToFreq(Me.rtbRxFreq.Text) \ 256 And &HFF
             Temp_RadioData.ChanStruct(SP, 1) = strToFreq(Me.rtbRxFreq.Text) And &HFF
         End If
 
@@ -495,7 +511,7 @@ OOPS:
                 Temp_RadioData.ChanStruct(SP, 1) = BinToBcd(CByte(VB.Right(Format(UHF_Freq_Table(cmbRxFrqTable.SelectedIndex - 1), "0000"), 2)))
             End If
         Else
-            Temp_RadioData.ChanStruct(SP, 0) = strToFreq(Me.rtbRxFreq.Text) / 256 And &HFF
+            Temp_RadioData.ChanStruct(SP, 0) = strToFreq(Me.rtbRxFreq.Text) \ 256 And &HFF
             Temp_RadioData.ChanStruct(SP, 1) = strToFreq(Me.rtbRxFreq.Text) And &HFF
             ' Non-VHF manual frequencies add bit 64 to byte 8. This is the same bit the 16-channel
             ' table code uses.

@@ -252,4 +252,620 @@ Partial Public Class frmMain
 
 #End Region
 
+    ' DetectUSB raises FoundUSB on the thread that searches for the cable.
+    Private WithEvents USBDetect As New DetectUSB
+    ' The alignment as it stood when a tuning panel was shown or saved; Cancel puts it back.
+    Private TuneSaved As Types.t_Alignments
+    Private TunePrefsSaved As Types.t_UserPrefs
+
+#Region "Start, the cable and quit"
+
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        RadioData.Initialize()
+        Init_TwoTone_Table()
+        For Each Model As t_RadioModel In RadioList
+            cmbType.Items.Add(Model.Name)
+        Next
+        lblComStatus.Text = "Dis-Connected"
+        Thread = New System.Threading.Thread(AddressOf USBDetect.FindPorts)
+        Thread.IsBackground = True
+        Thread.Start()
+    End Sub
+
+    Private Sub USBDetect_FoundUSB() Handles USBDetect.FoundUSB
+        Me.BeginInvoke(New MethodInvoker(Sub()
+                                             Connected = True
+                                             lblComStatus.Text = "Connected"
+                                             If AutoRead.Checked Then mradioRead.PerformClick()
+                                         End Sub))
+    End Sub
+
+    ''' <summary>
+    ''' While checked, the radio is read as soon as the cable is found, or at once when it already is.
+    ''' </summary>
+    Private Sub AutoRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutoRead.Click
+        AutoRead.Checked = Not AutoRead.Checked
+        If AutoRead.Checked And Connected Then mradioRead.PerformClick()
+    End Sub
+
+    Private Sub mfileQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfileQuit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        If pnlTune.Visible Then
+            ' Leaves tuning: transmitter off, back to the main screen.
+            DeactivateRadioTx()
+            pnlTune.Visible = False
+            pnlMain.Visible = True
+            Cursor = Cursors.Default
+        Else
+            Me.Close()
+        End If
+    End Sub
+
+    Public Sub DisableMenus()
+        MainMenu1.Enabled = False
+    End Sub
+
+    Public Sub EnableMenus()
+        MainMenu1.Enabled = True
+    End Sub
+
+#End Region
+
+#Region "Radio and file"
+
+    ''' <summary>
+    ''' Reads the model, asks for the radio's password where it has one, then reads its memory and
+    ''' shows it. A read that fails or is refused leaves the data as it was.
+    ''' </summary>
+    Private Sub mradioRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mradioRead.Click
+        Dim RType As Byte, Name As String = "", Rev As Single, MapId As Int16
+        If InProcess Then Exit Sub
+        InProcess = True
+        If ListenForModel(RType, Name, Rev, MapId) Then
+            If SearchResult < 0 Then
+                MsgBox("This radio model is not supported by this program.", MsgBoxStyle.Critical, "Unrecognized Radio")
+            ElseIf CheckPassword() Then
+                RadioType = RType
+                ModelName = Name
+                fwrev = Rev
+                ModelProperties()
+                If readCurrRadioData() Then
+                    LoadMainFormData()
+                Else
+                    MsgBox("The radio's data did not arrive complete. Please try again.", MsgBoxStyle.Critical, "Read Error")
+                End If
+            End If
+        End If
+        ResetStatusBar()
+        Cursor = Cursors.Default
+        InProcess = False
+    End Sub
+
+    ''' <summary>
+    ''' Writes the screen's data to the radio that is connected, under that radio's memory map.
+    ''' </summary>
+    Private Sub mradioProgram_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mradioProgram.Click
+        Dim RType As Byte, Name As String = "", Rev As Single, MapId As Int16
+        If InProcess Then Exit Sub
+        InProcess = True
+        CommitMainFormData()
+        If ListenForModel(RType, Name, Rev, MapId) Then ProgramRadio(RadioData, RType, Name, Rev, MapId)
+        ResetStatusBar()
+        Cursor = Cursors.Default
+        InProcess = False
+    End Sub
+
+    Private Sub mfileOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfileOpen.Click
+        MyCancel = False
+        If RecallRadioData() Then
+            LoadMainFormData()
+        ElseIf Not MyCancel Then
+            MsgBox("The file could not be read, or its radio model is not supported.", MsgBoxStyle.Critical, "Invalid Data File")
+        End If
+    End Sub
+
+    Private Sub mfileSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfileSave.Click
+        Dim MapId As Int16 = 0
+        If SearchResult >= 0 Then MapId = RadioList(SearchResult).MemMapId
+        CommitMainFormData()
+        RadioDataToOutbuf(RadioData, RadioType, ModelName, fwrev, MapId)
+        If Not saveRadioData() Then MsgBox("The file could not be written.", MsgBoxStyle.Critical, "Save Error")
+    End Sub
+
+    ''' <summary>
+    ''' Sets the model flags and the band's frequency table from RadioList(SearchResult), and shows
+    ''' the model. Returns False when no model was found.
+    ''' </summary>
+    Public Function ModelProperties() As Boolean
+        If SearchResult < 0 Then Return False
+        With RadioList(SearchResult)
+            ModelDescription = .Description
+            VHFmodel = .VHF
+            NXDN_model = .NXDN
+            DMR_model = .DMR
+            MURS = .MURS
+            Narr_3125_Model = .Narr3125
+            WidebandEn = .Wideband
+            DigitalAudioEn = .DigitalAudio
+            ProcType = .ProcType
+            NowTuning = .Tuning
+        End With
+        Dim TableMHz() As Single = IIf(VHFmodel, VHF_Table_MHz, UHF_Table_MHz)
+        Dim TableBW() As Byte = IIf(VHFmodel, VHF_Table_BW, UHF_Table_BW)
+        N_Table_Freqs = TableMHz.Length
+        ReDim RadioData.FreqTable(122)
+        ReDim RadioData.BWTable(122)
+        Array.Copy(TableMHz, RadioData.FreqTable, N_Table_Freqs)
+        Array.Copy(TableBW, RadioData.BWTable, N_Table_Freqs)
+        loading = True
+        cmbType.SelectedIndex = SearchResult
+        loading = False
+        Return True
+    End Function
+
+#End Region
+
+#Region "Main screen"
+
+    Private Sub LoadMainFormData()
+        With RadioData.UserPrefs
+            rtbCustID.Text = .EECust
+            chkRelayOp.Checked = .RelayOp
+            rtbMinimumRelayTime.Text = .MinimumRelayTime
+            chkInterruptModeEn.Checked = .InterruptModeEn
+            chkRecord_n_Play.Checked = .Record_n_Play
+            rtbDelayMessagePlayback.Text = .RecordPlayDelay
+            cmbRecordPlayRepeats.Text = .RecordPlayRepeats
+            chkSensorOnMsgEn.Checked = .SensorOnMsgEn
+            chkSensorOffMsgEn.Checked = .SensorOffMsgEn
+            chkPreAnnounceToneEn.Checked = .PreAnnounceToneEn
+            rtbPreAnnounceTone.Text = .BeepVol
+            chkPTTProg.Checked = .PTTPROGMDENA
+            rtbSpkrVol.Text = .ProgVol
+            chkWeatherAlertEn.Checked = .WeatherAlertEn
+            chkWeatherAlertRelayEn.Checked = .WeatherAlertRelayEn
+            cmbWxFreq.SelectedIndex = IIf(.WeatherCh < cmbWxFreq.Items.Count, .WeatherCh, -1)
+            rtbWeatherAlertTimeout.Text = .WeatherAlertTimeout
+            rbBatBackUp.Checked = .BatBackUpEn
+            rbSolarPowered.Checked = .SolarPoweredEn
+            chkBatterySaverEn.Checked = .BatterySaverEn
+            rtbBattSvrSleepTm.Text = .PWRSTRBOFFTIM
+            rtbBattSvrDelayTm.Text = .PwrStrobActiveDelay
+        End With
+        chkLowBatAlert.Checked = RadioData.MessageData.LowBatteryMessageEnabled
+        chkBatterySaverEn_Click(chkBatterySaverEn, New System.EventArgs())
+    End Sub
+
+    Private Sub CommitMainFormData()
+        With RadioData.UserPrefs
+            .EECust = rtbCustID.Text
+            .RelayOp = chkRelayOp.Checked
+            .MinimumRelayTime = Val(rtbMinimumRelayTime.Text)
+            .InterruptModeEn = chkInterruptModeEn.Checked
+            .Record_n_Play = chkRecord_n_Play.Checked
+            .RecordPlayDelay = Val(rtbDelayMessagePlayback.Text)
+            .RecordPlayRepeats = Math.Min(Val(cmbRecordPlayRepeats.Text), 255)
+            .SensorOnMsgEn = chkSensorOnMsgEn.Checked
+            .SensorOffMsgEn = chkSensorOffMsgEn.Checked
+            .PreAnnounceToneEn = chkPreAnnounceToneEn.Checked
+            .BeepVol = Val(rtbPreAnnounceTone.Text)
+            .PTTPROGMDENA = chkPTTProg.Checked
+            .ProgVol = Val(rtbSpkrVol.Text)
+            .WeatherAlertEn = chkWeatherAlertEn.Checked
+            .WeatherAlertRelayEn = chkWeatherAlertRelayEn.Checked
+            If cmbWxFreq.SelectedIndex >= 0 Then .WeatherCh = cmbWxFreq.SelectedIndex
+            .WeatherAlertTimeout = Val(rtbWeatherAlertTimeout.Text)
+            .BatBackUpEn = rbBatBackUp.Checked
+            .SolarPoweredEn = rbSolarPowered.Checked
+            .BatterySaverEn = chkBatterySaverEn.Checked
+            .PWRSTRBOFFTIM = Val(rtbBattSvrSleepTm.Text)
+            .PwrStrobActiveDelay = Val(rtbBattSvrDelayTm.Text)
+        End With
+        RadioData.MessageData.LowBatteryMessageEnabled = chkLowBatAlert.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Another model makes the data on the screen that model's, for a save or a program; its
+    ''' firmware is then the oldest the model supports.
+    ''' </summary>
+    Private Sub cmbType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbType.SelectedIndexChanged
+        If loading Or cmbType.SelectedIndex < 0 Then Exit Sub
+        SearchResult = cmbType.SelectedIndex
+        ModelName = RadioList(SearchResult).Name
+        RadioType = RadioList(SearchResult).RType
+        fwrev = RadioList(SearchResult).MinRev
+        ModelProperties()
+    End Sub
+
+    Private Sub chkBatterySaverEn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBatterySaverEn.Click
+        ' The saver's times apply only while it is on.
+        rtbBattSvrSleepTm.Enabled = chkBatterySaverEn.Checked
+        rtbBattSvrDelayTm.Enabled = chkBatterySaverEn.Checked
+    End Sub
+
+    Private Sub rtb_Enter(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles rtbCustID.Enter, rtbSpkrVol.Enter, rtbBattSvrSleepTm.Enter, rtbBattSvrDelayTm.Enter,
+                rtbMinimumRelayTime.Enter, rtbDelayMessagePlayback.Enter, rtbPreAnnounceTone.Enter,
+                rtbWeatherAlertTimeout.Enter, rtbDTMFOnTime.Enter, rtbDTMFOffTime.Enter, rtbDTMFStartDly.Enter
+        MyLength = sender.MaxLength
+        OldValue = sender.Text
+    End Sub
+
+    Private Sub rtb_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
+        Handles rtbCustID.KeyDown, rtbSpkrVol.KeyDown, rtbBattSvrSleepTm.KeyDown, rtbBattSvrDelayTm.KeyDown,
+                rtbMinimumRelayTime.KeyDown, rtbDelayMessagePlayback.KeyDown, rtbPreAnnounceTone.KeyDown,
+                rtbWeatherAlertTimeout.KeyDown, rtbDTMFOnTime.KeyDown, rtbDTMFOffTime.KeyDown, rtbDTMFStartDly.KeyDown
+        MyLength = sender.MaxLength
+        If e.KeyCode = Keys.Enter Then
+            ' Enter must not add a line: the box is held at its length until KeyPress restores it.
+            sender.MaxLength = sender.TextLength
+        End If
+    End Sub
+
+    Private Sub rtb_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
+        Handles rtbCustID.KeyPress, rtbSpkrVol.KeyPress, rtbBattSvrSleepTm.KeyPress, rtbBattSvrDelayTm.KeyPress,
+                rtbMinimumRelayTime.KeyPress, rtbDelayMessagePlayback.KeyPress, rtbPreAnnounceTone.KeyPress,
+                rtbWeatherAlertTimeout.KeyPress, rtbDTMFOnTime.KeyPress, rtbDTMFOffTime.KeyPress, rtbDTMFStartDly.KeyPress
+        Select Case e.KeyChar
+            Case Chr(KeyAscii_Enum.BACKSPACE)
+            Case Chr(KeyAscii_Enum.ESCAPE)
+                sender.Text = OldValue
+            Case Chr(KeyAscii_Enum.RETURN)
+                e.Handled = True
+                sender.MaxLength = MyLength
+                rtb_Leave(sender, New System.EventArgs())
+            Case Else
+                ' The customer ID takes any text, the other boxes digits only.
+                If sender.Name <> "rtbCustID" And Not Char.IsDigit(e.KeyChar) Then e.Handled = True
+        End Select
+    End Sub
+
+    Private Sub rtb_Leave(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles rtbCustID.Leave, rtbSpkrVol.Leave, rtbBattSvrSleepTm.Leave, rtbBattSvrDelayTm.Leave,
+                rtbMinimumRelayTime.Leave, rtbDelayMessagePlayback.Leave, rtbPreAnnounceTone.Leave,
+                rtbWeatherAlertTimeout.Leave, rtbDTMFOnTime.Leave, rtbDTMFOffTime.Leave, rtbDTMFStartDly.Leave
+        If MyLength <> 0 Then sender.MaxLength = MyLength
+        If CompareMinMaxRTB(sender) Then
+            OldValue = sender.Text
+        Else
+            sender.Text = OldValue
+        End If
+        ' The DTMF times are the radio's user settings that ProgramMiscData sends.
+        Select Case sender.Name
+            Case "rtbDTMFOnTime" : RadioData.UserPrefs.DtmfOn = Val(sender.Text)
+            Case "rtbDTMFOffTime" : RadioData.UserPrefs.DtmfOff = Val(sender.Text)
+            Case "rtbDTMFStartDly" : RadioData.UserPrefs.DtmfDel = Val(sender.Text)
+        End Select
+    End Sub
+
+#End Region
+
+#Region "Edit screens"
+
+    Private Sub mEdit_Frequency_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mEdit_Frequency.Click, mEditNXDN.Click, cmdFreqTone.Click
+        frmConvChnl.Show()
+    End Sub
+
+    Private Sub mFrequency_Table_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mFrequency_Table.Click
+        diaFreqTable.ShowDialog()
+    End Sub
+
+    Private Sub mRadioID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mRadioID.Click
+        frmReadOnlyHidden.Show()
+    End Sub
+
+    Private Sub mEditMessages_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mEditMessages.Click
+        frmMessages.Show()
+    End Sub
+
+    Private Sub tsmradioFirmware_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmradioFirmware.Click
+        GetFirmwareFile()
+    End Sub
+
+    ''' <summary>
+    ''' A list entry: "*" for a wideband or "." for a narrowband frequency, a space, then the
+    ''' frequency. Tag and bandwidth word are also handed back.
+    ''' </summary>
+    Public Function dot_star_tag(ByVal Freq As Single, ByVal BW As Byte, ByRef Tag As String, ByRef BWText As String) As String
+        Tag = IIf(BW = 0, "*", ".")
+        BWText = BoolWideNarrow(BW <> 0)
+        Return Tag & " " & FormatFreq(Freq)
+    End Function
+
+    ''' <summary>
+    ''' The nine preset two-tone codes, 91 to 99: 1st tone for 1 second, 2nd tone for 3 seconds.
+    ''' </summary>
+    Public Sub Init_TwoTone_Table()
+        Dim Tones() As Single = {349.0, 368.5, 389.0, 410.8, 433.7, 457.9, 483.5, 510.5, 539.0, 569.1, 600.9}
+        Dim i As Integer
+        For i = 0 To 8
+            RadioData.TwoToneTable(i) = New Types.t_TwoToneSignal With {.Tone1 = Tones(i), .Duration1 = 32, .Tone2 = Tones(i + 2), .Duration2 = 96}
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A two-tone frequency from its stored divisor: 3000 gives "1000".
+    ''' </summary>
+    Public Function Conv2ToneFreq(ByVal Divisor As Integer) As String
+        Return CStr(Math.Round(3000000 / Divisor, 1))
+    End Function
+
+#End Region
+
+#Region "Tuning"
+
+    Private Sub mTuneRadio_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mTuneRadio.Click
+        Dim RType As Byte, Name As String = "", Rev As Single, MapId As Int16
+        If ListenForModel(RType, Name, Rev, MapId) AndAlso ModelProperties() AndAlso ReadAlignmentData() Then
+            ' The values as read; User Values brings them back.
+            DefaultAlignments = currAlignmentData
+            rtbFreq.Text = freqToStr(RadioData.ReadOnlys.VHFALGNFREQ, VHFmodel)
+            tlpTX_Analog_Digital.Visible = NXDN_model Or DMR_model
+            rbDigitalDev.Visible = NXDN_model Or DMR_model
+            rtbDigitalDev.Visible = NXDN_model Or DMR_model
+            rbDigitalSuperDev.Visible = NXDN_model
+            rtbDigitalSuperDev.Visible = NXDN_model
+            pnlMain.Visible = False
+            pnlTune.Visible = True
+            ShowTunePanel(pnlFreq, _OptSelect_1)
+        Else
+            MsgBox("The radio's alignment could not be read.", MsgBoxStyle.Critical, "Tune Radio")
+        End If
+        ResetStatusBar()
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub cmdGroup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFreq.Click, cmdTone.Click, cmdPower.Click, cmdModBal.Click, cmdDev.Click, cmdDTMF.Click
+        Select Case sender.Name
+            Case "cmdFreq" : ShowTunePanel(pnlFreq, _OptSelect_1)
+            Case "cmdTone" : ShowTunePanel(pnlTone, _OptSelect_4)
+            Case "cmdPower" : ShowTunePanel(pnlPower, _OptSelect_20)
+            Case "cmdModBal" : ShowTunePanel(pnlPower, _OptSelect_22)
+            Case "cmdDev" : ShowTunePanel(pnlDev, _OptSelect_10)
+            Case "cmdDTMF" : ShowTunePanel(pnl2Tone, _OptSelect_30)
+        End Select
+    End Sub
+
+    Private Sub ShowTunePanel(ByVal Panel As Panel, ByVal Opt As RadioButton)
+        For Each Group As Control In flpAlign.Controls
+            Group.Visible = Group Is Panel
+        Next
+        TuneSaved = currAlignmentData
+        TunePrefsSaved = RadioData.UserPrefs
+        Opt.Checked = True
+        ShowTuneValues()
+    End Sub
+
+    ''' <summary>
+    ''' The value an option button stands for, by the number in its Tag; a NewValue sets it first.
+    ''' </summary>
+    Private Function TuneValue(ByVal Opt As Integer, Optional ByVal NewValue As Integer = -1) As Integer
+        With currAlignmentData
+            Select Case Opt
+                Case 1 : If NewValue >= 0 Then .FREF1 = NewValue
+                    Return .FREF1
+                Case 2 : If NewValue >= 0 Then .FREF2 = NewValue
+                    Return .FREF2
+                Case 4 : If NewValue >= 0 Then .WQCDEV = NewValue
+                    Return .WQCDEV
+                Case 5 : If NewValue >= 0 Then .NQCDEV = NewValue
+                    Return .NQCDEV
+                Case 10 : If NewValue >= 0 Then .WVDEV = NewValue
+                    Return .WVDEV
+                Case 11 : If NewValue >= 0 Then .WVQCDEV = NewValue
+                    Return .WVQCDEV
+                Case 12 : If NewValue >= 0 Then .NVDEV = NewValue
+                    Return .NVDEV
+                Case 13 : If NewValue >= 0 Then .NVQCDEV = NewValue
+                    Return .NVQCDEV
+                Case 14 : If NewValue >= 0 Then .DigN_DEV = NewValue
+                    Return .DigN_DEV
+                Case 15 : If NewValue >= 0 Then .DigSN_DEV = NewValue
+                    Return .DigSN_DEV
+                Case 20 : If NewValue >= 0 Then .PWRH = NewValue
+                    Return .PWRH
+                Case 21 : If NewValue >= 0 Then .PWRL = NewValue
+                    Return .PWRL
+                Case 22 : If NewValue >= 0 Then .MODBAL = NewValue
+                    Return .MODBAL
+                Case 23 : If NewValue >= 0 Then .EEBALSLP = NewValue
+                    Return .EEBALSLP
+                Case 30 : If NewValue >= 0 Then .WDTMFDEV = NewValue
+                    Return .WDTMFDEV
+                Case 31 : If NewValue >= 0 Then .NDTMFDEV = NewValue
+                    Return .NDTMFDEV
+            End Select
+        End With
+        With RadioData.UserPrefs
+            Select Case Opt
+                Case 32 : If NewValue >= 0 Then .DtmfOn = NewValue
+                    Return .DtmfOn
+                Case 33 : If NewValue >= 0 Then .DtmfOff = NewValue
+                    Return .DtmfOff
+                Case 34 : If NewValue >= 0 Then .DtmfDel = NewValue
+                    Return .DtmfDel
+                Case 35 : If NewValue >= 0 Then .TwoToneDel = NewValue
+                    Return .TwoToneDel
+                Case 36 : If NewValue >= 0 Then .DTMFstl = NewValue
+                    Return .DTMFstl
+            End Select
+        End With
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Fills the value box beside each option button, and sets each panel's scroll bar to the
+    ''' value of its picked option.
+    ''' </summary>
+    Private Sub ShowTuneValues()
+        For Each Group As Panel In {pnlFreq2, pnlTone2, pnlPower2, pnlDev2, pnl2Tone2}
+            For Each Opt As RadioButton In Group.Controls.OfType(Of RadioButton)()
+                Group.Controls.OfType(Of RichTextBox)().First(Function(Box) Math.Abs(Box.Top - Opt.Top) < 10).Text = TuneValue(Opt.Tag)
+                If Opt.Checked Then Group.Controls.OfType(Of HScrollBar)().First().Value = TuneValue(Opt.Tag)
+            Next
+        Next
+    End Sub
+
+    Private Sub OptSelect_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles _OptSelect_1.CheckedChanged, rbDigFreqAdj.CheckedChanged, _OptSelect_4.CheckedChanged, _OptSelect_5.CheckedChanged,
+                _OptSelect_10.CheckedChanged, _OptSelect_11.CheckedChanged, _OptSelect_12.CheckedChanged, _OptSelect_13.CheckedChanged,
+                rbDigitalDev.CheckedChanged, rbDigitalSuperDev.CheckedChanged, _OptSelect_20.CheckedChanged, _OptSelect_21.CheckedChanged,
+                _OptSelect_22.CheckedChanged, _OptSelect_23.CheckedChanged, _OptSelect_30.CheckedChanged, _OptSelect_31.CheckedChanged,
+                _OptSelect_32.CheckedChanged, _OptSelect_33.CheckedChanged, _OptSelect_34.CheckedChanged, _OptSelect_35.CheckedChanged,
+                _OptSelect_36.CheckedChanged
+        ' The scroll bar moves the value the picked option stands for.
+        If sender.Checked Then CType(sender.Parent, Control).Controls.OfType(Of HScrollBar)().First().Value = TuneValue(sender.Tag)
+    End Sub
+
+    Private Sub hsbAdjust_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) _
+        Handles _hsbAdjust_1.Scroll, _hsbAdjust_3.Scroll, _hsbAdjust_4.Scroll, _hsbAdjust_5.Scroll, _hsbAdjust_7.Scroll
+        Dim Opt As RadioButton = CType(sender.Parent, Control).Controls.OfType(Of RadioButton)().FirstOrDefault(Function(r) r.Checked)
+        If Opt Is Nothing Then Exit Sub
+        TuneValue(Opt.Tag, e.NewValue)
+        ShowTuneValues()
+    End Sub
+
+    ''' <summary>
+    ''' Keys the transmitter on the tuning channel, at the frequency typed when Tune On is checked.
+    ''' </summary>
+    Private Sub cmdTune_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles _cmdTune_1.Click, _cmdTune_3.Click, _cmdTune_4.Click, _cmdTune_5.Click, _cmdTune_7.Click
+        SendInitRadio(Types.eChnls.Tx)
+        ActivateRadioTx()
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles _cmdSave_1.Click, _cmdSave_3.Click, _cmdSave_4.Click, _cmdSave_5.Click, _cmdSave_7.Click
+        Select Case sender.Name
+            Case "_cmdSave_1" : ProgramFrequencyData()
+            Case "_cmdSave_3", "_cmdSave_4" : ProgramDeviationData()
+            Case "_cmdSave_5"
+                ProgramPowerData()
+                ProgramModBalData()
+            Case "_cmdSave_7" : ProgramMiscData()
+        End Select
+        DeactivateRadioTx()
+        TuneSaved = currAlignmentData
+        TunePrefsSaved = RadioData.UserPrefs
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles cmdCancel_1.Click, cmdCancel_3.Click, cmdCancel_4.Click, cmdCancel_5.Click, cmdCancel_7.Click
+        DeactivateRadioTx()
+        currAlignmentData = TuneSaved
+        RadioData.UserPrefs = TunePrefsSaved
+        ShowTuneValues()
+        Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' User Values puts back the alignment as read, Factory Defaults the radio's stored defaults;
+    ''' either is written only by a panel's Save.
+    ''' </summary>
+    Private Sub cmdUser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUser.Click, cmdReset.Click
+        If sender Is cmdUser Then
+            ResetToDefaultData()
+        Else
+            RestoreAlignmentsToDefaults()
+        End If
+        ShowTuneValues()
+    End Sub
+
+#End Region
+
+#Region "Terminal and printing"
+
+    Private Sub mradioTerminal_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mradioTerminal.Click
+        rtbTerminal.Visible = Not rtbTerminal.Visible
+        mradioTerminal.Checked = rtbTerminal.Visible
+        If rtbTerminal.Visible Then
+            rtbTerminal.BringToFront()
+            rtbTerminal.Focus()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Each key goes to the radio; what the radio answers is shown in its place.
+    ''' </summary>
+    Private Sub rtbTerminal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbTerminal.KeyPress
+        Dim i As Integer
+        e.Handled = True
+        ByteBuffer2 = Nothing
+        SendChar(e.KeyChar, 2, 1, Echo)
+        If ByteBuffer2 IsNot Nothing Then
+            ' The buffer holds one element past the bytes read.
+            For i = 0 To ByteBuffer2.Length - 2
+                rtbTerminal.AppendText(Chr(ByteBuffer2(i)))
+            Next
+        End If
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub mfilePageSetup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfilePageSetup.Click
+        PageSetupDialog1.ShowDialog()
+    End Sub
+
+    Private Sub mfilePrintPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfilePrintPreview.Click
+        PrintPreviewDialog1.ShowDialog()
+    End Sub
+
+    Private Sub mfilePrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfilePrint.Click
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
+    End Sub
+
+    ''' <summary>
+    ''' The radio's settings as the main screen shows them: model, customer ID, the channel's
+    ''' frequency and tone, then each option.
+    ''' </summary>
+    Public Function PrintLines() As List(Of String)
+        Dim Lines As New List(Of String)
+        Dim Digits As String = Format(BcdToBin(RadioData.ChanStruct(0, 0)), "00") & Format(BcdToBin(RadioData.ChanStruct(0, 1)), "00")
+        Dim ToneIndex As Integer
+        Lines.Add("Model:  " & ModelDescription)
+        Lines.Add("Customer ID:  " & rtbCustID.Text)
+        ' As in frmConvChnl.LoadConvData: a first digit 0 is a table code, any other a frequency.
+        If Val(Digits) = 0 Then
+            Lines.Add("Frequency:  none")
+        ElseIf Strings.Left(Digits, 1) = "0" Then
+            Lines.Add("Frequency:  " & FormatFreq(RadioData.FreqTable(TableFreqStr(Val(Digits)))) & " MHz")
+        Else
+            Lines.Add("Frequency:  " & freqToStr(RadioData.ChanStruct(0, 0) * 256I + RadioData.ChanStruct(0, 1), VHFmodel) & " MHz")
+        End If
+        If RadioData.ChanStruct(0, 4) And &H80 Then
+            ToneIndex = DQCIndexFromCode((RadioData.ChanStruct(0, 4) And 1) * 256 + RadioData.ChanStruct(0, 5))
+        Else
+            ToneIndex = BcdToBin(RadioData.ChanStruct(0, 5))
+        End If
+        If ToneIndex < frmConvChnl.cmbRxScc.Items.Count Then Lines.Add("Tone/Code:  " & frmConvChnl.cmbRxScc.Items(ToneIndex))
+        For Each Group As Panel In {pnlOptions, pnlBatteryOpt}
+            For Each Item As Control In Group.Controls.Cast(Of Control)().OrderBy(Function(c) c.Top * 1000 + c.Left)
+                If TypeOf Item Is CheckBox Then
+                    Lines.Add(Item.Text & ":  " & IIf(CType(Item, CheckBox).Checked, "On", "Off"))
+                ElseIf TypeOf Item Is RadioButton Then
+                    Lines.Add(Item.Text & ":  " & IIf(CType(Item, RadioButton).Checked, "On", "Off"))
+                ElseIf Item.AccessibleName <> "" Then
+                    Lines.Add(Item.AccessibleName & ":  " & Item.Text)
+                End If
+            Next
+        Next
+        Return Lines
+    End Function
+
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Dim y As Single = e.MarginBounds.Top
+        Using PrintFont As New Font("Arial", 10)
+            For Each Line As String In PrintLines()
+                e.Graphics.DrawString(Line, PrintFont, Brushes.Black, e.MarginBounds.Left, y)
+                y += PrintFont.GetHeight(e.Graphics)
+            Next
+        End Using
+    End Sub
+
+#End Region
+
 End Class

@@ -306,7 +306,7 @@ LoadMessageFormDataError:
             Do
                 ii = ii + 1
                 If (ii Mod 16) = 0 Then
-                    frmMain.ProgramAudio(txtailine, 1, 2, Echo)
+                    Comm.ProgramAudio(txtailine, 1, 2, Echo)
 
                     Print(1, ii.ToString & "  " & txtailine & "  " & txtvalline & vbCrLf)
                     ' This is the share of the buffer index reached. With 98307 elements and ii =
