@@ -233,8 +233,11 @@ Module TuningComm
 
 
         'Put power levels here
+        retalign.PWRH_XT = inbuf(835)
         retalign.PWRH = inbuf(836)
         retalign.PWRL = inbuf(837)
+        retalign.MODBAL = inbuf(&H16)
+        retalign.EEBALSLP = inbuf(&H17)
 
         retalign.NDTMFDEV = inbuf(842)
         retalign.NQCDEV = inbuf(843)
@@ -395,8 +398,8 @@ Module TuningComm
         Dim cmdstr As String = ""
         cmdstr = "????"
         SendCommandToRadio(cmdstr, 2, Comm.Echo)
-        ' Starting at 835, PWRH_XT, PWRH and PWRL fill 835 to 837. PWRH and PWRL are read back
-        ' from 836 and 837.
+        ' Starting at 835, PWRH_XT, PWRH and PWRL fill 835 to 837, where ParseAlignmentInBuf reads
+        ' them.
         cmdstr = "*02" & formattedHexint(835, 4) & formattedHex(currAlignmentData.PWRH_XT, 2) & formattedHex(currAlignmentData.PWRH, 2) & formattedHex(currAlignmentData.PWRL, 2) & vbCr 'sPWR_H
         SendCommandToRadio(cmdstr, 4, Comm.Echo)
 
