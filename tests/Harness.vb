@@ -22,7 +22,7 @@ Public Class Harness
     Private Answered As Form
 
     Public Sub New()
-        Environment.SetEnvironmentVariable("USB_DEVICES", Path.Combine(Path.GetTempPath(), "usb-devices-tests"))
+        Environment.SetEnvironmentVariable("USB_DEVICES", Path.Combine(Path.GetTempPath(), "usb-devices-" & Diagnostics.Process.GetCurrentProcess().Id))
         Radio = New RadioSim.Radio With {.Folder = Environment.CurrentDirectory}
         Radio.Start()
         PlainImage = Radio.Memory.Clone()
