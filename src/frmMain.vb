@@ -843,7 +843,7 @@ Partial Public Class frmMain
         End If
         If ToneIndex < frmConvChnl.cmbRxScc.Items.Count Then Lines.Add("Tone/Code:  " & frmConvChnl.cmbRxScc.Items(ToneIndex))
         For Each Group As Panel In {pnlOptions, pnlBatteryOpt}
-            For Each Item As Control In Group.Controls.Cast(Of Control)().OrderBy(Function(c) c.Top * 1000 + c.Left)
+            For Each Item As Control In Group.Controls.Cast(Of Control)().OrderBy(Function(c) (c.Top + c.Height \ 2) * 1000 + c.Left)
                 If TypeOf Item Is CheckBox Then
                     Lines.Add(Item.Text & ":  " & IIf(CType(Item, CheckBox).Checked, "On", "Off"))
                 ElseIf TypeOf Item Is RadioButton Then

@@ -78,6 +78,13 @@ Public Class Harness
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Types Text into a control, each key through its own KeyPress handlers.</summary>
+    Public Shared Sub Press(ByVal Target As Control, ByVal Text As String)
+        For Each Key As Char In Text
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyPressEventArgs(Key)})
+        Next
+    End Sub
+
     Public Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(All(c)))
     End Function
