@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 ''' <summary>
 ''' Jobs 13 and 14: the terminal and the printed settings.
 ''' </summary>
@@ -25,18 +23,32 @@ Public Class TerminalPrintTests
     End Sub
 
     <Fact>
-    Public Sub Print_ThePageHoldsTheModelAndFrequencyRead()
+    Public Sub Print_ThePrintedPageHoldsTheModelAndFrequencyRead()
         H.Run(Sub()
                   Dim f As frmMain = H.Main()
+                  Dim Folder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+                  Directory.CreateDirectory(Folder)
+                  Dim Before As Integer = Directory.GetFiles(Folder).Length
                   f.mradioRead.PerformClick()
-                  Dim Lines As List(Of String) = f.PrintLines()
-                  Assert.Contains("Model:  RQX-101 VHF", Lines)
-                  Assert.Contains("Frequency:  151.625000 MHz", Lines)
-                  Assert.Contains("Customer ID:  DEMO CUSTOMER", Lines)
-                  f.PrintDocument1.PrintController = New PreviewPrintController()
-                  f.PrintDocument1.Print()
-                  Assert.Single(CType(f.PrintDocument1.PrintController, PreviewPrintController).GetPreviewPageInfo())
+                  H.Answer(Harness.Click("OK"))
+                  f.mfilePrint.PerformClick()
+                  Dim Text As String = ""
+                  Harness.Wait(Function()
+                                   Dim Printed As String = Directory.GetFiles(Folder).OrderBy(Function(p) File.GetLastWriteTime(p)).Skip(Before).LastOrDefault()
+                                   If Printed IsNot Nothing Then Text = PdfText(Printed)
+                                   Return Text.Contains("Tone/Code")
+                               End Function)
+                  Assert.Contains("Model: RQX-101 VHF", Text)
+                  Assert.Contains("Frequency: 151.625000 MHz", Text)
+                  Assert.Contains("Customer ID: DEMO CUSTOMER", Text)
               End Sub)
     End Sub
+
+    Private Shared Function PdfText(ByVal Pdf As String) As String
+        Dim Reader As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & Pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Dim Text As String = Reader.StandardOutput.ReadToEnd()
+        Reader.WaitForExit()
+        Return Text
+    End Function
 
 End Class

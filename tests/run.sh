@@ -8,9 +8,14 @@ need=""
 command -v mono >/dev/null || need="$need mono-complete"
 command -v xvfb-run >/dev/null || need="$need xvfb xauth"
 command -v cc >/dev/null || need="$need gcc libc6-dev"
+command -v cupsd >/dev/null || need="$need cups printer-driver-cups-pdf"
+command -v pdftotext >/dev/null || need="$need poppler-utils"
 if [ -n "$need" ]; then
     apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends $need >/dev/null || exit 1
 fi
+# The print test prints to cups' PDF printer, as a user does.
+pgrep -x cupsd >/dev/null || cupsd
+lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF; }
 dotnet build tests/LMPCPS.Tests.vbproj -c Release -nologo -v quiet -clp:ErrorsOnly || exit 1
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 cd tests/bin/Release/net48 || exit 1
