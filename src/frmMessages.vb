@@ -106,8 +106,8 @@ LoadMessageFormDataError:
     End Function
 
     Public Sub LoadMessages()
-        chkSenDetOnEn.Checked = RadioData.UserPrefs.SensorOnMsgEn
-        chkSenDetOffEn.Checked = RadioData.UserPrefs.SensorOffMsgEn
+        chkSenDetOnEn.Checked = RadioData.MessageData.SensorOnMessageEnabled
+        chkSenDetOffEn.Checked = RadioData.MessageData.SensorOffMessageEnabled
 
     End Sub
 
@@ -271,9 +271,8 @@ LoadMessageFormDataError:
         txtvalline = ""
         Dim percentdone As Integer
         percentdone = 0
-        If AudioFilename <> "" Then
+        If AudioFilename <> "" AndAlso GetAudioFile(sender, AudioFilename) Then
 
-            Call GetAudioFile(sender, AudioFilename)
             Dim filename As String
             Dim message As String
             Dim rtnStatus As String
@@ -326,8 +325,8 @@ LoadMessageFormDataError:
             ProgressBar1.Visible = False
             FileClose(1)
 
+            Return True
         End If
-        Return True
     End Function
     Function GetAudioFileName() As String
 
@@ -353,13 +352,13 @@ LoadMessageFormDataError:
 
         End If
     End Function
-    Sub GetAudioFile(ByVal sender As Object, ByVal AudioFilename As String)
+    Function GetAudioFile(ByVal sender As Object, ByVal AudioFilename As String) As Boolean
         Dim read_file As Short
         Dim reccnt As Byte
         Dim maxmsgs As Byte
         Dim buflen As Integer
 
-
+        GetAudioFile = False
         read_file = FreeFile()
         Try
             FileOpen(read_file, AudioFilename, OpenMode.Binary, OpenAccess.Read)
@@ -367,7 +366,7 @@ LoadMessageFormDataError:
         Catch ex As Exception
             MsgBox("Can not access " & AudioFilename & " " & ex.Message)
             FileClose(1)
-            Exit Sub
+            Exit Function
         End Try
 
         AudioData.FileID = New String(" ", 5)
@@ -405,11 +404,12 @@ LoadMessageFormDataError:
         Else
             MsgBox("This doesn't appear to be a valid audio data file...Please try again.", MsgBoxStyle.Critical, "Invalid Data File")
             FileClose(read_file)
-            Exit Sub
+            Exit Function
         End If
         FileClose(read_file)
+        GetAudioFile = True
 
-    End Sub
+    End Function
 
     Private Sub cmdPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSenDetOffPlay.Click, cmdSenDetOnPlay.Click
         Dim msg As String
