@@ -43,7 +43,8 @@ Public Class diaFreqTable
             Next
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .MultiSelect = False
-            w = .Columns.GetColumnsWidth(DataGridViewElementStates.Visible)
+            ' Mono's GetColumnsWidth(Visible) counts no column, so the widths are added here.
+            w = .Columns.Cast(Of DataGridViewColumn)().Sum(Function(c) c.Width)
             ' Past 11 rows the grid is widened by 20 pixels rather than 2, room for its vertical
             ' scroll bar.
             If .RowCount > 11 Then

@@ -385,7 +385,6 @@
 		'rbNone
 		'
 		Me.rbNone.AutoSize = True
-		Me.rbNone.Checked = True
 		Me.rbNone.Location = New System.Drawing.Point(3, 4)
 		Me.rbNone.Name = "rbNone"
 		Me.rbNone.Size = New System.Drawing.Size(51, 17)
