@@ -74,11 +74,11 @@ Module ModelSupport
     Public ProcType As Byte
     Public NowTuning As t_Tunings
 
-    ' Hard band limits in MHz, set by frmConvChnl from the ReadOnlys.
-    Public VHF_Hard_thisMin As Double
-    Public VHF_Hard_thisMax As Double
-    Public UHF_Hard_thisMin As Double
-    Public UHF_Hard_thisMax As Double
+    ' Hard band limits in MHz as freqToStr gives them, set by frmConvChnl from the ReadOnlys.
+    Public VHF_Hard_thisMin As String
+    Public VHF_Hard_thisMax As String
+    Public UHF_Hard_thisMin As String
+    Public UHF_Hard_thisMax As String
 
     ''' <summary>
     ''' Table codes, MHz and bandwidth (0 wide, 1 narrow) of each entry of a band's table. A
