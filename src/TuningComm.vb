@@ -57,10 +57,10 @@ Module TuningComm
                 StepSize = 6250
             End If
 
-            ' The entered MHz value becomes 6.25 kHz steps counted from 297.6 MHz (47616 × 6250
-            ' Hz), e.g. 400.000 MHz gives 64000 − 47616 = 16384, sent as "4000". Text that is not
-            ' a number makes CDbl throw.
-            RT1Value = CInt((CInt(CDbl(frmMain.rtbFreq.Text) * 1000000) / 6250) - 47616)
+            ' The entered MHz value becomes steps of StepSize less 47616 steps, as freqToStr reads
+            ' it: UHF 400.000 MHz or VHF 160.000 MHz gives 64000 − 47616 = 16384, sent as "4000".
+            ' Text that is not a number makes CDbl throw.
+            RT1Value = CInt((CInt(CDbl(frmMain.rtbFreq.Text) * 1000000) / StepSize) - 47616)
 
             If (chnl = Types.eChnls.Tx) Then
                 t_str = formattedHexint(RT1Value, 4)
