@@ -1270,7 +1270,8 @@ Check_Port:
         Do
             numread = frmMain.SerialPort1.BytesToRead()
             ReDim bytebuf(numread)
-            frmMain.SerialPort1.Read(bytebuf, 0, numread)
+            ' Mono's Read waits for data even when asked for none, which would stop the timeout.
+            If numread > 0 Then frmMain.SerialPort1.Read(bytebuf, 0, numread)
             ' Echo is rebuilt from each read rather than accumulated, so ChkCHR must arrive within
             ' a single read.
             Echo = Chr(bytebuf(0))
