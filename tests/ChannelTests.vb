@@ -20,22 +20,6 @@ Public Class ChannelTests
         Return c
     End Function
 
-    ''' <summary>
-    ''' Enters Box, types Text over what it holds (each key through KeyPress, which may change or
-    ''' refuse it), then leaves for Next.
-    ''' </summary>
-    Private Shared Sub Type(ByVal Box As RichTextBox, ByVal Text As String, ByVal [Next] As Control)
-        Dim OnKeyPress As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Box.Focus()
-        Box.SelectAll()
-        For Each Key As Char In Text
-            Dim e As New KeyPressEventArgs(Key)
-            OnKeyPress.Invoke(Box, {e})
-            If Not e.Handled And e.KeyChar <> Chr(0) Then Box.SelectedText = e.KeyChar
-        Next
-        [Next].Focus()
-    End Sub
-
     Private Function Bytes(ByVal Address As Integer, ByVal Count As Integer) As Integer()
         Return H.Radio.Memory.Skip(Address).Take(Count).Select(Function(b) CInt(b)).ToArray()
     End Function
@@ -48,11 +32,11 @@ Public Class ChannelTests
                   Dim c As frmConvChnl = OpenChannel(f.mEdit_Frequency)
                   Assert.Equal("151.625000", c.rtbRxFreq.Text)
                   Assert.Equal("97.4 Hz", c.cmbRxScc.Text)
-                  Type(c.rtbRxFreq, "154.6", c.cmbRxScc)
+                  Harness.Type(c.rtbRxFreq, "154.6", c.cmbRxScc)
                   c.cmbRxScc.SelectedIndex = 16
                   c.rbDTMF.Checked = True
-                  Type(c.rtbPriUnit, "12a*#", c.rtbResetTime)
-                  Type(c.rtbResetTime, "30", c.cmdDone)
+                  Harness.Type(c.rtbPriUnit, "12a*#", c.rtbResetTime)
+                  Harness.Type(c.rtbResetTime, "30", c.cmdDone)
                   c.cmdDone.PerformClick()
                   f.mradioProgram.PerformClick()
                   Assert.Equal({&H37, &H90, &H32, &HEA, &H20, &H16}, Bytes(32, 6))
@@ -105,8 +89,8 @@ Public Class ChannelTests
                   Assert.Equal("VHF Maximum Frequency:  174.000000 MHz", r.lblVHFMaxFreq.Text)
                   Assert.Equal("UHF Alignment Frequency:  460.000000 MHz", r.lblUHFAlignFreq.Text)
                   Assert.Equal("123", r.rtbFinger.Text)
-                  Type(r.rtbFinger, "ABC", r.rtbPw)
-                  Type(r.rtbPw, "PW1", r.cmdDone)
+                  Harness.Type(r.rtbFinger, "ABC", r.rtbPw)
+                  Harness.Type(r.rtbPw, "PW1", r.cmdDone)
                   r.cmdDone.PerformClick()
                   f.mradioProgram.PerformClick()
                   Assert.Equal("ABC", Encoding.ASCII.GetString(H.Radio.Memory, 196, 3))
@@ -152,11 +136,11 @@ Public Class ChannelTests
                   Assert.Equal("none", c.cmbTableSelection.Text)
                   Assert.Equal("210.7 Hz", c.cmbRxScc.Text)
                   Assert.Equal("0", c.cmbSquelch.Text)
-                  Type(c.rtbRxFreq, "150.003125", c.cmbRxScc)
-                  Type(c.rtbRxFreq, "154.601", c.cmbRxScc)
-                  Type(c.rtbRxFreq, "149", c.cmbRxScc)
+                  Harness.Type(c.rtbRxFreq, "150.003125", c.cmbRxScc)
+                  Harness.Type(c.rtbRxFreq, "154.601", c.cmbRxScc)
+                  Harness.Type(c.rtbRxFreq, "149", c.cmbRxScc)
                   Narr_3125_Model = False
-                  Type(c.rtbRxFreq, "150.009375", c.cmbRxScc)
+                  Harness.Type(c.rtbRxFreq, "150.009375", c.cmbRxScc)
                   Assert.Equal({"Invalid Frequency", "Out of Range!", "Invalid Frequency"}, H.Dialogs)
                   Assert.Equal("150.003125", c.rtbRxFreq.Text)
                   c.cmdDone.PerformClick()
@@ -207,7 +191,7 @@ Public Class ChannelTests
                   ' A UHF frequency typed by hand sets the band bit, and reads back as UHF.
                   c = OpenChannel(f.mEdit_Frequency)
                   c.chkWideband.Checked = False
-                  Type(c.rtbRxFreq, "462.5625", c.cmbRxScc)
+                  Harness.Type(c.rtbRxFreq, "462.5625", c.cmbRxScc)
                   c.cmdDone.PerformClick()
                   c = OpenChannel(f.mEdit_Frequency)
                   Assert.Equal("462.562500", c.rtbRxFreq.Text)
@@ -225,9 +209,9 @@ Public Class ChannelTests
                   c.rbDTMF.Checked = True
                   c.chkGroupCall.Checked = True
                   c.chkAllCall.Checked = True
-                  Type(c.rtbPriUnit, "0*#", c.rtbGrpCall)
-                  Type(c.rtbGrpCall, "abc", c.rtbAllCall)
-                  Type(c.rtbAllCall, "D98", c.cmdDone)
+                  Harness.Type(c.rtbPriUnit, "0*#", c.rtbGrpCall)
+                  Harness.Type(c.rtbGrpCall, "abc", c.rtbAllCall)
+                  Harness.Type(c.rtbAllCall, "D98", c.cmdDone)
                   c.cmdDone.PerformClick()
                   With RadioData.ANIList(0)
                       Assert.Equal({0, 14, 15}, .DTMFData.Take(.DTMF_NumDigits).Select(Function(b) CInt(b)))
@@ -237,7 +221,7 @@ Public Class ChannelTests
                   c = OpenChannel(f.mEdit_Frequency)
                   Assert.Equal({"0*#", "ABC", "D98"}, {c.rtbPriUnit.Text, c.rtbGrpCall.Text, c.rtbAllCall.Text})
                   c.rbSelcall.Checked = True
-                  Type(c.rtbPriUnit, "1*a#bd", c.cmdDone)
+                  Harness.Type(c.rtbPriUnit, "1*a#bd", c.cmdDone)
                   c.cmdDone.PerformClick()
                   Assert.Equal(48, RadioData.UserPrefs.InbandSignal)
                   Assert.Equal({1, 10, 11, 13}, RadioData.ANIList(0).DTMFData.Take(RadioData.ANIList(0).DTMF_NumDigits).Select(Function(b) CInt(b)))
@@ -256,13 +240,13 @@ Public Class ChannelTests
                   Dim c As frmConvChnl = OpenChannel(f.mEdit_Frequency)
                   c.rb2Tone.Checked = True
                   c.cmbTwoToneTable.SelectedIndex = 0
-                  Type(c.rtbDecode1stTone, "600", c.rtbDecode1stDur)
-                  Type(c.rtbDecode1stDur, "1", c.rtbDecode2ndTone)
-                  Type(c.rtbDecode2ndTone, "1000", c.rtbDecode2ndDur)
-                  Type(c.rtbDecode2ndDur, "3", c.chkAllCall)
+                  Harness.Type(c.rtbDecode1stTone, "600", c.rtbDecode1stDur)
+                  Harness.Type(c.rtbDecode1stDur, "1", c.rtbDecode2ndTone)
+                  Harness.Type(c.rtbDecode2ndTone, "1000", c.rtbDecode2ndDur)
+                  Harness.Type(c.rtbDecode2ndDur, "3", c.chkAllCall)
                   c.chkAllCall.Checked = True
-                  Type(c.rtbDecodeAllCallTone, "1500", c.rtbDecodeAllCallDur)
-                  Type(c.rtbDecodeAllCallDur, "2", c.cmdDone)
+                  Harness.Type(c.rtbDecodeAllCallTone, "1500", c.rtbDecodeAllCallDur)
+                  Harness.Type(c.rtbDecodeAllCallDur, "2", c.cmdDone)
                   c.cmdDone.PerformClick()
                   f.mradioProgram.PerformClick()
                   Assert.Equal(&H10, H.Radio.Memory(36) And &H30)
@@ -288,7 +272,7 @@ Public Class ChannelTests
                   Dim f As frmMain = H.Main()
                   f.mradioRead.PerformClick()
                   Dim c As frmConvChnl = OpenChannel(f.mEdit_Frequency)
-                  Type(c.rtbResetTime, "300", c.cmdDone)
+                  Harness.Type(c.rtbResetTime, "300", c.cmdDone)
                   Assert.Equal("0", c.rtbResetTime.Text)
                   c.rbDTMF.Checked = True
                   H.Answer(Harness.Click("Abort"))

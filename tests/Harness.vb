@@ -78,11 +78,20 @@ Public Class Harness
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Types Text into a control, each key through its own KeyPress handlers.</summary>
-    Public Shared Sub Press(ByVal Target As Control, ByVal Text As String)
+    ''' <summary>
+    ''' Enters Box, types Text over what it holds (each key through KeyPress, which may change or
+    ''' refuse it), then leaves for Next.
+    ''' </summary>
+    Public Shared Sub Type(ByVal Box As RichTextBox, ByVal Text As String, ByVal [Next] As Control)
+        Dim OnKeyPress As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Box.Focus()
+        Box.SelectAll()
         For Each Key As Char In Text
-            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyPressEventArgs(Key)})
+            Dim e As New KeyPressEventArgs(Key)
+            OnKeyPress.Invoke(Box, {e})
+            If Not e.Handled And e.KeyChar <> Chr(0) Then Box.SelectedText = e.KeyChar
         Next
+        [Next].Focus()
     End Sub
 
     Public Shared Function All(ByVal Parent As Control) As IEnumerable(Of Control)

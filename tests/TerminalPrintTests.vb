@@ -15,7 +15,7 @@ Public Class TerminalPrintTests
                   Dim f As frmMain = H.Main()
                   f.mradioTerminal.PerformClick()
                   Assert.True(f.rtbTerminal.Visible)
-                  Harness.Press(f.rtbTerminal, "?")
+                  Harness.Type(f.rtbTerminal, "?", f.rtbTerminal)
                   Assert.Equal("??", f.rtbTerminal.Text)
                   f.mradioTerminal.PerformClick()
                   Assert.False(f.rtbTerminal.Visible)
