@@ -21,6 +21,7 @@ if [ "${1:-}" = radio ]; then
 fi
 if ! lpstat -p PDF >/dev/null 2>&1; then
     pgrep -x cupsd >/dev/null || cupsd
+    for i in 1 2 3 4 5 6 7 8 9 10; do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
     lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF
 fi
 cd $out
