@@ -717,7 +717,7 @@ Partial Public Class frmMain
                 _OptSelect_32.CheckedChanged, _OptSelect_33.CheckedChanged, _OptSelect_34.CheckedChanged, _OptSelect_35.CheckedChanged,
                 _OptSelect_36.CheckedChanged
         ' The scroll bar moves the value the picked option stands for.
-        If sender.Checked Then CType(sender.Parent, Control).Controls.OfType(Of HScrollBar)().First().Value = TuneValue(sender.Tag)
+        If sender.Checked Then ShowTuneValues()
     End Sub
 
     Private Sub hsbAdjust_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) _
