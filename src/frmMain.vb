@@ -811,10 +811,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mfilePrintPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfilePrintPreview.Click
+        ' Under Mono a preview keeps the status-dialog controller a Print leaves, and so prints to the printer.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
         PrintPreviewDialog1.ShowDialog()
     End Sub
 
     Private Sub mfilePrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mfilePrint.Click
+        ' A preview under Mono leaves its own controller on PrintDocument1.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
         If PrintDialog1.ShowDialog() = DialogResult.OK Then PrintDocument1.Print()
     End Sub
 
@@ -843,7 +847,7 @@ Partial Public Class frmMain
         End If
         If ToneIndex < frmConvChnl.cmbRxScc.Items.Count Then Lines.Add("Tone/Code:  " & frmConvChnl.cmbRxScc.Items(ToneIndex))
         For Each Group As Panel In {pnlOptions, pnlBatteryOpt}
-            For Each Item As Control In Group.Controls.Cast(Of Control)().OrderBy(Function(c) (c.Top + c.Height \ 2) * 1000 + c.Left)
+            For Each Item As Control In Group.Controls.Cast(Of Control)().OrderBy(Function(c) c.TabIndex)
                 If TypeOf Item Is CheckBox Then
                     Lines.Add(Item.Text & ":  " & IIf(CType(Item, CheckBox).Checked, "On", "Off"))
                 ElseIf TypeOf Item Is RadioButton Then

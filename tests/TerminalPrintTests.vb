@@ -23,14 +23,22 @@ Public Class TerminalPrintTests
     End Sub
 
     <Fact>
-    Public Sub Print_ThePrintedPageHoldsTheModelAndFrequencyRead()
+    Public Sub Print_AfterAPreviewThePrintedPageHoldsTheSettingsInScreenOrder()
         H.Run(Sub()
                   Dim f As frmMain = H.Main()
                   Dim Folder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
                   Directory.CreateDirectory(Folder)
                   Dim Before As Integer = Directory.GetFiles(Folder).Length
+                  ' Each preview is closed once it has drawn its page, as a user sees it.
+                  Dim Drawn As Boolean
+                  AddHandler f.PrintDocument1.EndPrint, Sub() Drawn = True
+                  Dim ClosePreview As Action(Of Form) = Sub(p As Form)
+                                                            Harness.Wait(Function() Drawn)
+                                                            p.Close()
+                                                        End Sub
                   f.mradioRead.PerformClick()
-                  H.Answer(Harness.Click("OK"))
+                  H.Answer(ClosePreview, Harness.Click("OK"))
+                  f.mfilePrintPreview.PerformClick()
                   f.mfilePrint.PerformClick()
                   Dim Text As String = ""
                   Harness.Wait(Function()
@@ -41,6 +49,13 @@ Public Class TerminalPrintTests
                   Assert.Contains("Model: RQX-101 VHF", Text)
                   Assert.Contains("Frequency: 151.625000 MHz", Text)
                   Assert.Contains("Customer ID: DEMO CUSTOMER", Text)
+                  Assert.InRange(Text.IndexOf("Relay Latched"), 0, Text.IndexOf("Minimum Relay Time"))
+                  ' A preview after the print sends nothing to the printer.
+                  Drawn = False
+                  H.Answer(ClosePreview)
+                  f.mfilePrintPreview.PerformClick()
+                  Threading.Thread.Sleep(3000)
+                  Assert.Equal(Before + 1, Directory.GetFiles(Folder).Length)
               End Sub)
     End Sub
 
