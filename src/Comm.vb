@@ -74,8 +74,9 @@ Module Comm
 
     ''' <summary>
     ''' The radio echoes "?" as "??", and four consecutive echoes mean it is ready. Any other reply
-    ''' resets both counters. The loop gives up after 4 seconds, or after the fourth send failure
-    ''' without a good echo in between. A single "!!" reply means the radio is running its loader.
+    ''' resets that count, and a good echo resets the failure count. The loop gives up after 4
+    ''' seconds, or after the fourth send failure without a good echo in between. A single "!!"
+    ''' reply means the radio is running its loader.
     ''' </summary>
     Public Function PingRadio() As Boolean
         'ping radio at COM port set up to configure mode
@@ -105,12 +106,12 @@ Module Comm
             Sleep(15)
             If Echo = "??" Then
                 tries = tries + 1
+                Errcnt = 0
                 Sleep(50)
             ElseIf Echo = "!!" Then         'One shot response for Radio in boot mode
                 GoTo Radio_In_Loader
             Else
                 tries = 0
-                Errcnt = 0
             End If
         Loop Until Errcnt = 4 Or tries = 4 Or DateAndTime.Timer >= Timeout + 4
 
@@ -162,12 +163,12 @@ Radio_In_Loader:
         strRev = Mid(Echo, 3, 2)
         ' Rev is RType plus the two revision characters read as hundredths; for RType 1 the
         ' revision is first offset by 50, so "03" becomes 1.53. A one-character string counts as
-        ' tenths. Single.Parse throws FormatException if the characters are not a number.
+        ' tenths. A missing or non-numeric revision counts as 0.
         If RType = &H1 Then strRev = (Val(strRev) + 50).ToString 'UHF
         If Len(strRev) = 1 Then
-            Rev = RType + (Single.Parse(strRev) / 10)
+            Rev = RType + (Val(strRev) / 10)
         Else
-            Rev = RType + (Single.Parse(strRev) / 100)
+            Rev = RType + (Val(strRev) / 100)
         End If
         If SearchBy_Radio_Info(Rev, RType, i) Then
             mem_map_id = RadioList(SearchResult).MemMapId
@@ -319,9 +320,9 @@ Radio_In_Loader:
                 SendChar(vbCrLf, 4, 1, Echo)      'tell radio to abort current programming
                 Sleep(15)
                 Debug.Print(outBufCtr)
-                ' Under map 46, address 1024 falls in no rejected range, so this scan stops there
-                ' at the latest and the Else branch below ends the transfer.
-                Do Until OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id)
+                ' The scan stops at the next writable address, or at 1024 where the Else branch
+                ' below ends the transfer; a map with no writable address reaches 1024 at once.
+                Do Until outBufCtr >= 1024 OrElse OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id)
                     outBufCtr += 1
                 Loop
                 If outBufCtr < 1024 Then
@@ -1035,6 +1036,8 @@ ComPortCheck:
             wstring = "/"
         ElseIf InStr(usr_fmt, ".") > 0 Then
             wstring = "."
+        ElseIf InStr(usr_fmt, "-") > 0 Then
+            wstring = "-"
         Else
             'Do Nothing Base date can't be determined properly
         End If
@@ -1233,7 +1236,7 @@ Check_Port:
                 ReDim Preserve ByteBuffer2(Diff)
                 Array.Copy(bytebuf, 0, ByteBuffer2, Diff - ncnt, ncnt)
             End If
-        Loop Until ncnt >= count Or ctimer > otimer + waittime
+        Loop Until Diff >= count Or ctimer > otimer + waittime
         If ncnt = 0 And count <> 0 Then
             Exit Sub
         End If
@@ -1257,9 +1260,9 @@ Check_Port:
 Check_Port:
         If frmMain.SerialPort1.IsOpen Then
         Else
-            SetSerialPort()
-            ' If the port was closed, it is opened and the call returns without sending.
-            Exit Sub
+            ' If the port was closed, it is opened first; the call returns without sending only
+            ' when it cannot be opened.
+            If SetSerialPort() = False Then Exit Sub
         End If
 
         'send message to radio 

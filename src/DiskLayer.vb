@@ -45,6 +45,7 @@ Module DiskLayer
         Return True
 
 writeDatafail:
+        FileSystem.FileClose(ifn)
         Return False
 
     End Function
@@ -78,6 +79,7 @@ writeDatafail:
         Const MAX_BUFFER As Integer = 65536
         Dim LocalBuf(MAX_BUFFER) As Byte
         Dim is_MURS As Boolean = False
+        Dim FileType As Byte, FileModel As String, FileRev As Single
 
         On Error GoTo readDatafail
 
@@ -104,10 +106,10 @@ writeDatafail:
                 LocalBuf(i) = SourceRadio2.Buf(i)
             Next
 
-            RadioType = SourceRadio2.RadioType
-            ModelName = SourceRadio2.ModelName
-            ModelName = RTrim(ModelName)
-            fwrev = SourceRadio2.fwrev
+            FileType = SourceRadio2.RadioType
+            FileModel = SourceRadio2.ModelName
+            FileModel = RTrim(FileModel)
+            FileRev = SourceRadio2.fwrev
 
             FileSystem.FileClose(ifn)
 
@@ -121,10 +123,10 @@ writeDatafail:
 
         ' Keeps the low 7 bits, then reads their hex digits as a decimal number. For example, &H95
         ' becomes &H15, then "15", then 15.
-        RadioType = CByte(Val(Hex(RadioType And &H7F)))
+        FileType = CByte(Val(Hex(FileType And &H7F)))
 
         If MURS_Programmer Then
-            Select Case ModelName
+            Select Case FileModel
                 Case "RQX-111M", "RQX-121M-XT", "RQX-117M", "RQX-127M-XT"
                     is_MURS = True
             End Select
@@ -136,11 +138,14 @@ writeDatafail:
             End If
         End If
 
-        If Not SearchBy_File_Info(fwrev, RadioType, ModelName) Then Return False
+        If Not SearchBy_File_Info(FileRev, FileType, FileModel) Then Return False
 
-        ' inbuf is replaced only after the header, MURS and firmware checks pass, so a rejected
-        ' file leaves the current data in place.
+        ' inbuf and the model are replaced only after the header, MURS and firmware checks pass,
+        ' so a rejected file leaves the current data in place.
         inbuf = LocalBuf
+        RadioType = FileType
+        ModelName = FileModel
+        fwrev = FileRev
 
         Call frmMain.ModelProperties()
 
@@ -252,6 +257,7 @@ readDatafail:
 
         FileSystem.FilePut(ifn, AudioData)
         FileSystem.FileClose(ifn)
+        SaveAudioFile = True
 
     End Function
 

@@ -39,6 +39,8 @@ Module Types
         ''' example, 0 To 10 gives 11 entries.
         ''' </summary>
         Public Sub Initialize()
+            ReDim FreqTable(0 To 122)
+            ReDim BWTable(0 To 122)
             ReDim TwoToneTable(0 To 8)
             IDCodeTable.Initialize()
             IDCodeTableDef.Initialize()
@@ -545,7 +547,7 @@ End Structure
         Dim i As Integer
         ' Digits are read most significant first, each worth its position in hex2. Only the
         ' uppercase characters listed there are recognized.
-        Dim hex2 As String = "0123456789ABCD"
+        Dim hex2 As String = "0123456789ABCDEF"
         For i = 1 To Len(hexn)
             Result = (Result * 16 + (InStr(hex2, Mid(hexn, i, 1)) - 1))
         Next

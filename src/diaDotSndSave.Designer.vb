@@ -140,6 +140,7 @@ Partial Class diaDotSndSave
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.pnlStatus2)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "diaDotSndSave"

@@ -54,7 +54,7 @@ Partial Friend Class frmConvChnl
                 ' Durations are kept in 1/32 second steps, so the entry snaps to the nearest step
                 ' and is shown to two places, e.g. 1.1 gives 35.2, which CInt makes 35, shown as
                 ' 1.09.
-                Temp = CInt(CDbl(sender.Text) * 32)
+                Temp = CInt(Val(sender.Text) * 32)
                 sender.Text = CStr(Math.Round(Temp / 32, 2))
 
                 'test for range
@@ -73,7 +73,7 @@ Partial Friend Class frmConvChnl
             Case "rtbDecode1stTone", "rtbDecode2ndTone", "rtbDecodeAllCallTone", "rtbEncode1stTone", "rtbEncode1stTone", "rtbEncode2ndTone"
                 'test for range
                 If sender.text <> "" Then
-                    If Val(sender.Text = 0) <> 0 Then
+                    If Val(sender.Text) = 0 Then
                         sender.Text = ""
                     End If
                 End If
@@ -84,7 +84,7 @@ Partial Friend Class frmConvChnl
                         ' A tone is held as 3,000,000 divided by its frequency, rounded to a whole
                         ' number, e.g. 1000 gives 3000. The text is then rebuilt from that whole
                         ' number so the box shows the stored value, not the typed one.
-                        Temp = CInt(3000000 / CDbl(sender.Text))
+                        Temp = CInt(3000000 / Val(sender.Text))
                         sender.Text = frmMain.Conv2ToneFreq(Temp)
 
 

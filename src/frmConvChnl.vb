@@ -195,13 +195,14 @@ Partial Friend Class frmConvChnl
         Exit Function
 OOPS:
         CheckConvData = False
-        Resume Next
+        Exit Function
 
 
     End Function
     ''' <summary>
     ''' Writes call flags, in-band decode settings, byte 8, reset time, frequency, QC code and
-    ''' squelch into Temp_RadioData. Returns False when the user stops at a validation prompt.
+    ''' squelch into Temp_RadioData. Returns False when the user stops at a validation prompt, or
+    ''' after telling the user that a value could not be stored.
     ''' </summary>
     Public Function CommitConvData() As Boolean
         CommitConvData = False
@@ -230,7 +231,7 @@ OOPS:
             If rtbDecodeAllCallTone.Focused Then
                 rtb_Leave(rtbDecodeAllCallTone, New System.EventArgs())
             End If
-            If Val(rtbDecodeAllCallTone.Text) <> 0 Or rtbDecodeAllCallTone.Text <> "" Then
+            If Val(rtbDecodeAllCallTone.Text) <> 0 And rtbDecodeAllCallTone.Text <> "" Then
                 ' Tone is stored as 3000000 divided by the frequency typed: 1000 gives 3000, and
                 ' 1500 gives 2000.
                 Temp_RadioData.PrimaryInfo(SP).ToneAll = (3000000 / CDbl(rtbDecodeAllCallTone.Text))
@@ -242,7 +243,7 @@ OOPS:
                 rtb_Leave(rtbDecodeAllCallDur, New System.EventArgs())
             End If
             If rtbDecodeAllCallDur.Text <> "" Then
-                If rtbDecodeAllCallDur.Text > "7.96" Then
+                If Val(rtbDecodeAllCallDur.Text) > 7.96 Then
                     ' Durations are stored multiplied by 32, capped at 7.96; the cap gives 254.72,
                     ' under 256.
                     Temp_RadioData.PrimaryInfo(SP).DurationAll = CSng("7.96") * 32
@@ -254,7 +255,7 @@ OOPS:
             If rtbDecode1stTone.Focused Then
                 rtb_Leave(rtbDecode1stTone, New System.EventArgs())
             End If
-            If Val(rtbDecode1stTone.Text) <> 0 Or rtbDecode1stTone.Text <> "" Then
+            If Val(rtbDecode1stTone.Text) <> 0 And rtbDecode1stTone.Text <> "" Then
                 Temp_RadioData.PrimaryInfo(SP).Tone1 = (3000000 / CDbl(rtbDecode1stTone.Text))
             End If
 
@@ -262,7 +263,7 @@ OOPS:
                 rtb_Leave(rtbDecode1stDur, New System.EventArgs())
             End If
             If rtbDecode1stDur.Text <> "" Then
-                If rtbDecode1stDur.Text > "7.96" Then
+                If Val(rtbDecode1stDur.Text) > 7.96 Then
                     Temp_RadioData.PrimaryInfo(SP).Duration1 = CSng("7.96") * 32
                 Else
                     Temp_RadioData.PrimaryInfo(SP).Duration1 = CDbl(rtbDecode1stDur.Text) * 32
@@ -272,7 +273,7 @@ OOPS:
             If rtbDecode2ndTone.Focused Then
                 rtb_Leave(rtbDecode2ndTone, New System.EventArgs())
             End If
-            If Val(rtbDecode2ndTone.Text) <> 0 Or rtbDecode2ndTone.Text <> "" Then
+            If Val(rtbDecode2ndTone.Text) <> 0 And rtbDecode2ndTone.Text <> "" Then
                 Temp_RadioData.PrimaryInfo(SP).Tone2 = (3000000 / CDbl(rtbDecode2ndTone.Text))
             End If
 
@@ -280,7 +281,7 @@ OOPS:
                 rtb_Leave(rtbDecode2ndDur, New System.EventArgs())
             End If
             If rtbDecode2ndDur.Text <> "" Then
-                If rtbDecode2ndDur.Text > "7.96" Then
+                If Val(rtbDecode2ndDur.Text) > 7.96 Then
                     Temp_RadioData.PrimaryInfo(SP).Duration2 = CSng("7.96") * 32
                 Else
                     Temp_RadioData.PrimaryInfo(SP).Duration2 = CDbl(rtbDecode2ndDur.Text) * 32
@@ -461,7 +462,7 @@ OOPS:
                         Temp_RadioData.ANIList(SP).DTMF_All_NumDigits = CByte(Len(Me.rtbAllCall.Text))
 
                         For i = 0 To Len(Me.rtbAllCall.Text) - 1
-                            Temp_RadioData.ANIList(SP).DTMF_All_Data(i) = InStr("0123456789ABCD*#", Mid(Me.rtbAllCall.Text, i + 1, 1)) - 1
+                            Temp_RadioData.ANIList(SP).DTMF_All_Data(i) = hex2num(Mid(Me.rtbAllCall.Text, i + 1, 1))
                         Next i
                         Temp_RadioData.PrimaryInfo(SP).AllCall = True
                     End If
@@ -544,7 +545,8 @@ OOPS:
         Exit Function
 OOPS:
         CommitConvData = False
-        Resume Next
+        MsgBox("Error saving form data...", MsgBoxStyle.Critical, "Form System Error")
+        Exit Function
 
     End Function
 End Class

@@ -288,13 +288,15 @@ LoadMessageFormDataError:
             Call SendCommandToRadio(rtnStatus, JJ, Echo, 6)
 
             ' Each 16-byte line is logged here with its index, its characters and their decimal
-            ' values.
+            ' values. A log that cannot be opened is reported, and programming goes on without it.
             filename = AppPath & "\image.txt"
+            Dim Logging As Boolean = True
             Try
                 FileOpen(1, filename, OpenMode.Output)
             Catch ex As Exception
                 MsgBox("Can not access " & filename & " " & ex.Message)
                 FileClose(1)
+                Logging = False
             End Try
             ii = 0
             ' Bytes from index 2 onward are sent in 16-byte lines. Index 2 starts the first line,
@@ -307,7 +309,7 @@ LoadMessageFormDataError:
                 If (ii Mod 16) = 0 Then
                     Comm.ProgramAudio(txtailine, 1, 2, Echo)
 
-                    Print(1, ii.ToString & "  " & txtailine & "  " & txtvalline & vbCrLf)
+                    If Logging Then Print(1, ii.ToString & "  " & txtailine & "  " & txtvalline & vbCrLf)
                     ' This is the share of the buffer index reached. With 98307 elements and ii =
                     ' 49152 it gives Int(49.99...) = 49.
                     percentdone = Int(ii / (AudioBuffer.Length - 0) * 100)
@@ -377,7 +379,13 @@ LoadMessageFormDataError:
             ' The file is reopened so that the full record is read from byte 1 and not after the
             ' 5-byte ID. A valid file must start with "RRAD1".
             FileOpen(read_file, AudioFilename, OpenMode.Binary, OpenAccess.Read)
-            FileGet(read_file, AudioData)
+            Try
+                FileGet(read_file, AudioData)
+            Catch ex As Exception
+                MsgBox("Can not access " & AudioFilename & " " & ex.Message)
+                FileClose(read_file)
+                Exit Function
+            End Try
             reccnt = AudioData.MessagesRecorded
             maxmsgs = AudioData.MessagesEnabled
             buflen = AudioData.Buf.Length

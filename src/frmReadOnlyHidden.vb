@@ -10,9 +10,9 @@ Friend Class frmReadOnlyHidden
     Private Function CommitROHData() As Boolean
         On Error GoTo L0
 
-        ' A failure after this line leaves the new password written while the finger code stays
-        ' unchanged.
-        RadioData.Hidden.Password = Trim(rtbPw.Text)
+        ' A password LoadROHData kept hidden stays as it is unless a new one is typed. A failure
+        ' after this line leaves the new password written while the finger code stays unchanged.
+        If rtbPw.Text <> "" Or RadioData.Hidden.Password = LastPW Then RadioData.Hidden.Password = Trim(rtbPw.Text)
         RadioData.Hidden.FINGER = Trim(rtbFinger.Text)
         CurrFingerCode = RadioData.Hidden.FINGER
         Return True
@@ -55,7 +55,7 @@ L0:
 		End Try
 
         ' The stored password is shown only when it matches LastPW. Otherwise the box starts
-        ' blank, and OK then saves an empty password unless a new one is typed.
+        ' blank, and OK then keeps the stored password unless a new one is typed.
         If RadioData.Hidden.Password = LastPW Then
             rtbPw.Text = RadioData.Hidden.Password
         Else

@@ -105,7 +105,15 @@ Public Class ChannelTests
                   Harness.Wait(Function() r.Visible)
                   Assert.Equal("ABC", r.rtbFinger.Text)
                   Assert.Equal("PW1", r.rtbPw.Text)
-                  r.Close()
+                  ' A new password is not shown when the screen opens again, and OK keeps it.
+                  Harness.Type(r.rtbPw, "PW2", r.cmdDone)
+                  r.cmdDone.PerformClick()
+                  f.mRadioID.PerformClick()
+                  r = LM_PCPS.My.MyProject.Forms.frmReadOnlyHidden
+                  Harness.Wait(Function() r.Visible)
+                  Assert.Equal("", r.rtbPw.Text)
+                  r.cmdDone.PerformClick()
+                  Assert.Equal("PW2", RadioData.Hidden.Password)
               End Sub)
     End Sub
 
@@ -236,10 +244,17 @@ Public Class ChannelTests
     Public Sub TwoToneDecode_IsProgrammedWithItsTonesAndTimes()
         H.Run(Sub()
                   Dim f As frmMain = H.Main()
+                  H.Radio.Memory(966) = 96
                   f.mradioRead.PerformClick()
                   Dim c As frmConvChnl = OpenChannel(f.mEdit_Frequency)
                   c.rb2Tone.Checked = True
+                  c.cmbTwoToneTable.SelectedIndex = 1
+                  Assert.Equal({"1", "3"}, {c.rtbDecode1stDur.Text, c.rtbDecode2ndDur.Text})
                   c.cmbTwoToneTable.SelectedIndex = 0
+                  ' Text that is no number is taken up to where it stops being one.
+                  Harness.Type(c.rtbDecode1stTone, "1.2.3", c.rtbDecode1stDur)
+                  Harness.Type(c.rtbDecode1stDur, "1.2.3", c.rtbDecode2ndTone)
+                  Assert.Equal("1.19", c.rtbDecode1stDur.Text)
                   Harness.Type(c.rtbDecode1stTone, "600", c.rtbDecode1stDur)
                   Harness.Type(c.rtbDecode1stDur, "1", c.rtbDecode2ndTone)
                   Harness.Type(c.rtbDecode2ndTone, "1000", c.rtbDecode2ndDur)
@@ -270,8 +285,19 @@ Public Class ChannelTests
     Public Sub DecodeChecks_AskForAMissingUnitCodeAndKeepTheResetTimeInRange()
         H.Run(Sub()
                   Dim f As frmMain = H.Main()
+                  H.Radio.Memory(36) = 0
                   f.mradioRead.PerformClick()
+                  ' A reset time left empty cannot be stored: Done says so and keeps no signalling.
                   Dim c As frmConvChnl = OpenChannel(f.mEdit_Frequency)
+                  c.rb2Tone.Checked = True
+                  c.rtbResetTime.Focus()
+                  c.rtbResetTime.Text = ""
+                  c.cmdDone.Focus()
+                  c.cmdDone.PerformClick()
+                  Assert.Equal({"Form System Error"}, H.Dialogs)
+                  Assert.Equal(0, RadioData.UserPrefs.InbandSignal)
+                  H.Dialogs.Clear()
+                  c = OpenChannel(f.mEdit_Frequency)
                   Harness.Type(c.rtbResetTime, "300", c.cmdDone)
                   Assert.Equal("0", c.rtbResetTime.Text)
                   c.rbDTMF.Checked = True
@@ -285,6 +311,17 @@ Public Class ChannelTests
                   c.cmdDone.PerformClick()
                   Assert.Equal(32, RadioData.UserPrefs.InbandSignal)
                   Assert.Equal(0, RadioData.ANIList(0).DTMF_NumDigits)
+                  ' A stored tone code outside the list leaves none chosen: Done says so and goes
+                  ' back to editing.
+                  H.Radio.Memory(37) = &HFF
+                  f.mradioRead.PerformClick()
+                  c = OpenChannel(f.mEdit_Frequency)
+                  H.Dialogs.Clear()
+                  H.Answer(Harness.Click("OK"))
+                  c.cmdDone.PerformClick()
+                  Assert.Equal({"Form System Error"}, H.Dialogs)
+                  Assert.False(c.IsDisposed)
+                  c.Close()
               End Sub)
     End Sub
 

@@ -55,6 +55,25 @@ Public Class MainWindowTests
                   Assert.Equal("READ TEST", f.rtbCustID.Text)
                   Assert.Equal("RQX-101", f.cmbType.Text)
                   Assert.Equal(H.Radio.Memory(14).ToString(), f.rtbSpkrVol.Text)
+                  ' With the port closed and the cable gone, the read gives up after four failed
+                  ' sends; were it to go on, the cable comes back at the fifth.
+                  f.SerialPort1.Close()
+                  H.Radio.Stop()
+                  Dim Plugged As Boolean
+                  Try
+                      H.Answer(Harness.Click("Yes"), Harness.Click("OK"), Harness.Click("Yes"), Harness.Click("OK"),
+                               Harness.Click("Yes"), Harness.Click("OK"), Harness.Click("Yes"), Harness.Click("OK"),
+                               Sub(d As Form)
+                                   H.Radio.Start()
+                                   Plugged = True
+                                   Harness.Click("Yes")(d)
+                               End Sub)
+                      f.mradioRead.PerformClick()
+                  Finally
+                      If Not Plugged Then H.Radio.Start()
+                  End Try
+                  Assert.False(Plugged, "the read went on past four failed sends")
+                  Assert.Equal(8, H.Dialogs.Count)
               End Sub)
     End Sub
 
@@ -88,6 +107,25 @@ Public Class MainWindowTests
                   f.rtbCustID.Text = "PROGRAMMED"
                   f.mradioProgram.PerformClick()
                   Assert.Equal(&H80, H.Radio.Memory(0) And &H80)
+                  Assert.Equal("PROGRAMMED", Encoding.ASCII.GetString(H.Radio.Memory, 152, 10))
+                  ' Where the short date runs year-month-day with hyphens, the day count still goes
+                  ' to bytes 199-200.
+                  Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                  Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("sv-SE")
+                  Try
+                      f.mradioProgram.PerformClick()
+                  Finally
+                      Threading.Thread.CurrentThread.CurrentCulture = Culture
+                  End Try
+                  Assert.Equal((Today - #12/31/1979#).Days, H.Radio.Memory(199) * 256 + H.Radio.Memory(200))
+                  ' A model this program does not know takes no write, and programming ends.
+                  H.Radio.ModelNumber = &H99
+                  Try
+                      f.rtbCustID.Text = "UNKNOWN"
+                      f.mradioProgram.PerformClick()
+                  Finally
+                      H.Radio.ModelNumber = 1
+                  End Try
                   Assert.Equal("PROGRAMMED", Encoding.ASCII.GetString(H.Radio.Memory, 152, 10))
               End Sub)
     End Sub
@@ -126,6 +164,17 @@ Public Class MainWindowTests
                   f.mfileOpen.PerformClick()
                   Assert.Contains("Invalid Data File", H.Dialogs)
                   Assert.Equal("KEPT", f.rtbCustID.Text)
+                  ' A file of a model this program does not know leaves the model as it was.
+                  f.mradioRead.PerformClick()
+                  FileName = Path.Combine(Path.GetTempPath(), "other.rdf")
+                  H.Answer(Harness.ChooseFile(FileName))
+                  f.mfileSave.PerformClick()
+                  Dim Saved() As Byte = File.ReadAllBytes(FileName)
+                  Encoding.ASCII.GetBytes("RQX-999").CopyTo(Saved, 19)
+                  File.WriteAllBytes(FileName, Saved)
+                  H.Answer(Harness.ChooseFile(FileName))
+                  f.mfileOpen.PerformClick()
+                  Assert.Equal("RQX-101", ModelName)
               End Sub)
     End Sub
 

@@ -46,8 +46,16 @@ Public Class MessageTests
                   Assert.Equal("RRAD1", Text.Encoding.ASCII.GetString(File.ReadAllBytes(FileName), 0, 5))
                   Array.Clear(H.Radio.Audio(1), 0, RadioSim.Radio.SlotBytes)
                   Array.Clear(H.Radio.Audio(2), 0, RadioSim.Radio.SlotBytes)
-                  H.Answer(Harness.ChooseFile(FileName))
-                  m.cmdRecAll.PerformClick()
+                  ' The program's log cannot be written, which stops no programming.
+                  Dim Log As String = Path.Combine(AppPath, "image.txt")
+                  File.Delete(Log)
+                  Directory.CreateDirectory(Log)
+                  Try
+                      H.Answer(Harness.ChooseFile(FileName))
+                      m.cmdRecAll.PerformClick()
+                  Finally
+                      Directory.Delete(Log)
+                  End Try
                   Assert.Equal(Saved(1), H.Radio.Audio(1))
                   Assert.Equal(Saved(2), H.Radio.Audio(2))
                   m.cmdDone.PerformClick()
