@@ -377,8 +377,12 @@ Radio_In_Loader:
 
         SetSerialPort = True
         If frmMain.SerialPort1.IsOpen Then
-            frmMain.SerialPort1.DiscardInBuffer()
-            frmMain.SerialPort1.DiscardOutBuffer()
+            Try
+                frmMain.SerialPort1.DiscardInBuffer()
+                frmMain.SerialPort1.DiscardOutBuffer()
+            Catch ex As Exception
+                ' The port of a cable that was pulled out cannot be cleared; it is closed below.
+            End Try
             Application.DoEvents()
 ComPortCheck:
             Try

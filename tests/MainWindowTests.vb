@@ -55,13 +55,12 @@ Public Class MainWindowTests
                   Assert.Equal("READ TEST", f.rtbCustID.Text)
                   Assert.Equal("RQX-101", f.cmbType.Text)
                   Assert.Equal(H.Radio.Memory(14).ToString(), f.rtbSpkrVol.Text)
-                  ' With the port closed and the cable gone, the read gives up after four failed
-                  ' sends; were it to go on, the cable comes back at the fifth.
-                  f.SerialPort1.Close()
+                  ' With the cable pulled out, the read gives up after four failed sends; were it to
+                  ' go on, the cable comes back at the fifth.
                   H.Radio.Stop()
                   Dim Plugged As Boolean
                   Try
-                      H.Answer(Harness.Click("Yes"), Harness.Click("OK"), Harness.Click("Yes"), Harness.Click("OK"),
+                      H.Answer(Harness.Click("Yes"), Harness.Click("Yes"), Harness.Click("OK"), Harness.Click("Yes"), Harness.Click("OK"),
                                Harness.Click("Yes"), Harness.Click("OK"), Harness.Click("Yes"), Harness.Click("OK"),
                                Sub(d As Form)
                                    H.Radio.Start()
@@ -73,7 +72,7 @@ Public Class MainWindowTests
                       If Not Plugged Then H.Radio.Start()
                   End Try
                   Assert.False(Plugged, "the read went on past four failed sends")
-                  Assert.Equal(8, H.Dialogs.Count)
+                  Assert.Equal(9, H.Dialogs.Count)
               End Sub)
     End Sub
 
