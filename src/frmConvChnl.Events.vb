@@ -1,7 +1,7 @@
 Partial Friend Class frmConvChnl
     Inherits System.Windows.Forms.Form
 
-#Region "Unaltered Events and Methods"
+#Region "Events and Methods"
     Private Sub rtb_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbRxFreq.Leave, rtbPriUnit.Leave, rtbAllCall.Leave, rtbGrpCall.Leave, rtbDecodeAllCallDur.Leave, rtbDecodeAllCallTone.Leave, rtbDecode2ndDur.Leave, rtbDecode1stDur.Leave, rtbDecode1stTone.Leave, rtbDecode2ndTone.Leave, rtbResetTime.Leave
 
         'This event checks for a valid entry in the number boxes and

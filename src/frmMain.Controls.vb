@@ -10,7 +10,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Windows Controls Added in Main_Dialog.Designer.vb"
+#Region "Windows Controls Added in frmMain.Designer.vb"
 
     ''' <summary>
     ''' Declaring these WithEvents lets Handles clauses bind to them. Dropping WithEvents or

@@ -1,8 +1,8 @@
 Imports System.Text
 
 ''' <summary>
-''' Jobs 7 to 9: the channel editor, the frequency table list and the radio ID screen, then the
-''' channel codes they rest on. Channel 0 is memory bytes 32 to 41.
+''' The channel editor, the frequency table list and the radio ID screen, then the channel
+''' codes they rest on. Channel 0 is memory bytes 32 to 41.
 ''' </summary>
 <Collection("Radio")>
 Public Class ChannelTests

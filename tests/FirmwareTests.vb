@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 12: firmware update from the menu, and from a radio whose ping finds its loader.
+''' Firmware update from the menu, and from a radio whose ping finds its loader.
 ''' </summary>
 <Collection("Radio")>
 Public Class FirmwareTests

@@ -1,8 +1,7 @@
 Imports System.Text
 
 ''' <summary>
-''' Jobs 1 to 6 and 15: start, the cable and auto read, read, program, .rdf files, the main screen
-''' and quit.
+''' Start, the cable and auto read, read, program, .rdf files, the main screen and quit.
 ''' </summary>
 <Collection("Radio")>
 Public Class MainWindowTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 10: voice messages, from Edit, Messages.
+''' Voice messages, from Edit, Messages.
 ''' </summary>
 <Collection("Radio")>
 Public Class MessageTests

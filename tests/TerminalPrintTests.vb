@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 13 and 14: the terminal and the printed settings.
+''' The terminal and the printed settings.
 ''' </summary>
 <Collection("Radio")>
 Public Class TerminalPrintTests

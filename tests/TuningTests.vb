@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Job 11: Tune Radio, its panels and the Program routines they reach.
+''' Tune Radio, its panels and the Program routines they reach.
 ''' </summary>
 <Collection("Radio")>
 Public Class TuningTests
