@@ -543,12 +543,12 @@ ComPortCheck:
         crd.Hidden.Password = Trim(LocalLockKey)
 
         'next
-        Dim Start_Addr, Bit_Offset As Int16
+        Dim Start_Addr, Base_Addr As Int16
         ' ChanStruct(i, j) is byte 32 + 10 * i + j, so the table covers 32-131; (2, 3) is byte 55.
         For i = 0 To 9
-            Bit_Offset = (i * 10) + 32
+            Base_Addr = (i * 10) + 32
             For j = 0 To 9
-                Start_Addr = Bit_Offset + j
+                Start_Addr = Base_Addr + j
                 crd.ChanStruct(i, j) = inbuf(Start_Addr)
             Next
         Next
@@ -566,9 +566,9 @@ ComPortCheck:
             ' Record layout from 461: +0 digit count, +1..+7 digits, +8 flags, +9 and +10..+16
             ' all-call count and digits, +17 and +18..+24 group count and digits. The tone and
             ' duration fields are fixed here, not read from memory.
-            Bit_Offset = 461
+            Base_Addr = 461
             For i = 0 To 0
-                Start_Addr = (i * 25) + Bit_Offset
+                Start_Addr = (i * 25) + Base_Addr
                 For j = 0 To 6
                     crd.ANIList(i).DTMFData(j) = inbuf(Start_Addr + j + 1)
                 Next
@@ -597,11 +597,11 @@ ComPortCheck:
             Next
 
             'backup machine
-            Bit_Offset = 711
+            Base_Addr = 711
             ' The backup record at 711 holds a count, seven digits and a flag byte in which only
             ' 0x02 is used.
             For i = 0 To 0
-                Start_Addr = (i * 9) + Bit_Offset
+                Start_Addr = (i * 9) + Base_Addr
 
                 crd.ANIList(i).DTMF_Sec_NumDigits = inbuf(Start_Addr)
                 For j = 0 To 6
@@ -615,9 +615,9 @@ ComPortCheck:
             Next
 
         ElseIf crd.UserPrefs.InbandSignal = &H10 Then 'Do 2-Tone Setup
-            Bit_Offset = 461
+            Base_Addr = 461
             For i = 0 To 0
-                Start_Addr = (i * 10) + Bit_Offset
+                Start_Addr = (i * 10) + Base_Addr
                 ' In two-tone mode the area at 461 is laid out differently. +0 equal to 2 enables
                 ' it and +1 is the decode table number. Tones are big-endian pairs at +2/+3, +5/+6
                 ' and +9/+10, durations are at +4, +7 and +11, and +8 holds the flags.
@@ -645,9 +645,9 @@ ComPortCheck:
                 crd.PrimaryInfo(i).DurationAll = inbuf(Start_Addr + 11)
             Next
 
-            Bit_Offset = 711
+            Base_Addr = 711
             For i = 0 To 0
-                Start_Addr = (i * 9) + Bit_Offset
+                Start_Addr = (i * 9) + Base_Addr
                 j = inbuf(Start_Addr + 1)
                 If j <> 0 And j <= 9 Then
                     crd.PrimaryInfo(i).Sec_DecodeTableNumber = j
@@ -662,24 +662,24 @@ ComPortCheck:
             Next
         Else
             'All other inband signaling prtocols used to have data for two tones... set quiet bit to off
-            Bit_Offset = 461
+            Base_Addr = 461
             For i = 0 To 0
-                Start_Addr = (i * 25) + Bit_Offset
+                Start_Addr = (i * 25) + Base_Addr
                 crd.PrimaryInfo(i).TwoToneEn = False
             Next
-            Bit_Offset = 711
+            Base_Addr = 711
             For i = 0 To 0
-                Start_Addr = (i * 9) + Bit_Offset
+                Start_Addr = (i * 9) + Base_Addr
                 crd.PrimaryInfo(i).Sec_TwoToneEn = False
             Next
         End If
 
         ' Two tone table does not work for the L/M and Q series. It was three tone... Now it is a 6 tone table
         If DMR_model = False Then 'this mode uses 3 tones (20 bytes)
-            Bit_Offset = 960
+            Base_Addr = 960
             flg = False
             For i = 0 To 8
-                Start_Addr = (i * 7) + Bit_Offset
+                Start_Addr = (i * 7) + Base_Addr
                 crd.TwoToneTable(i).RingTone = IIf(inbuf(Start_Addr) And &H1, True, False)
                 crd.TwoToneTable(i).MonTrip = IIf(inbuf(Start_Addr) And &H10, True, False)
                 crd.TwoToneTable(i).Xpond = IIf(inbuf(Start_Addr) And &H4, True, False)
@@ -731,17 +731,17 @@ ComPortCheck:
         crd.IDCodeTable.IDDelay = Int((inbuf(800) / 32) * 1000)
         crd.IDCodeTable.IDDuration = Int((inbuf(801) / 32) * 1000)
 
-        Bit_Offset = 802
+        Base_Addr = 802
         For i = 0 To 14
-            Start_Addr = (i * 2) + Bit_Offset
+            Start_Addr = (i * 2) + Base_Addr
             ' Each ID code is a big-endian 16-bit value in tenths: bytes 0x0F, 0xA0 (4000) read as
             ' 400.
             crd.IDCodeTable.IDCODE(i) = ((inbuf(Start_Addr) * 256) + inbuf(Start_Addr + 1)) / 10
         Next
 
-        Bit_Offset = 930
+        Base_Addr = 930
         For i = 0 To 14
-            Start_Addr = (i * 2) + Bit_Offset
+            Start_Addr = (i * 2) + Base_Addr
             crd.IDCodeTableDef.IDCODE(i) = ((inbuf(Start_Addr) * 256) + inbuf(Start_Addr + 1)) / 10
         Next
 
@@ -773,7 +773,7 @@ ComPortCheck:
         Dim cFreq As Single
         Dim cde As Integer
         Dim depsource, UHFDEVTX, VHFDEVTX, UHFDEVRX, VHFDEVRX, UHFLOWVOLLMT, UHFHIGHVOLLMT, VHFLOWVOLLMT, VHFHIGHVOLLMT, Master_VOLOff_lmt As Int16
-        Dim TDeny, TOlderThan As DateTime
+        Dim BaseDate, ThisDay As DateTime
         Dim ts As Integer
         Dim strNum As String
         Dim FLTMP As Int16
@@ -819,7 +819,7 @@ ComPortCheck:
         outBuf(15) = crd.UserPrefs.BeepVol
         outBuf(16) = crd.UserPrefs.RecordPlayDelay
         outBuf(17) = crd.UserPrefs.RecordPlayRepeats
-        Dim Bit_Offset, Start_Addr, Minusone As Int16
+        Dim Base_Addr, Start_Addr, Minusone As Int16
         For i = 0 To 9
             For j = 0 To 9
                 outBuf(32 + (i * 10) + j) = crd.ChanStruct(i, j)
@@ -864,9 +864,9 @@ ComPortCheck:
 
         '' Does the radio Have A/A Old/A-A Spyder/A+T-A Spyder/2 tone
         If crd.UserPrefs.InbandSignal = &H20 Or crd.UserPrefs.InbandSignal = &H30 Then 'Only DTMF/Fleetsync support...
-            Bit_Offset = 461
+            Base_Addr = 461
             For i = 0 To 0
-                Start_Addr = (i * 25) + Bit_Offset
+                Start_Addr = (i * 25) + Base_Addr
                 outBuf(Start_Addr) = crd.ANIList(i).DTMF_NumDigits
 
                 For j = 0 To 6
@@ -891,9 +891,9 @@ ComPortCheck:
             Next
 
             'backup machine
-            Bit_Offset = 711
+            Base_Addr = 711
             For i = 0 To 0
-                Start_Addr = (i * 25) + Bit_Offset
+                Start_Addr = (i * 25) + Base_Addr
 
                 outBuf(Start_Addr) = crd.ANIList(i).DTMF_Sec_NumDigits
                 For j = 0 To 6
@@ -905,9 +905,9 @@ ComPortCheck:
             Next
         ElseIf crd.UserPrefs.InbandSignal = &H10 Then 'Do 2-Tone Setup
 
-            Bit_Offset = 461
+            Base_Addr = 461
             For i = 0 To 0
-                Start_Addr = (i * 25) + Bit_Offset
+                Start_Addr = (i * 25) + Base_Addr
                 If crd.PrimaryInfo(i).TwoToneEn Then
                     outBuf(Start_Addr + 0) = 2
                 Else
@@ -931,10 +931,10 @@ ComPortCheck:
                 outBuf(Start_Addr + 11) = crd.PrimaryInfo(i).DurationAll
             Next
 
-            Bit_Offset = 711
+            Base_Addr = 711
             For i = 0 To 0
-                Start_Addr = (i * 9) + Bit_Offset
-                outBuf(Bit_Offset + 1) = crd.PrimaryInfo(0).Sec_DecodeTableNumber
+                Start_Addr = (i * 9) + Base_Addr
+                outBuf(Base_Addr + 1) = crd.PrimaryInfo(0).Sec_DecodeTableNumber
                 outBuf(Start_Addr + 2) = crd.PrimaryInfo(i).Sec_Tone1 \ 256
                 outBuf(Start_Addr + 3) = crd.PrimaryInfo(i).Sec_Tone1 Mod 256
                 outBuf(Start_Addr + 4) = crd.PrimaryInfo(i).Sec_Duration1
@@ -948,14 +948,14 @@ ComPortCheck:
         Else
             ' With no recognised signalling, only the first byte of each record at 461 and 711 is
             ' zeroed. The rest of both records keeps what was read.
-            Bit_Offset = 461
+            Base_Addr = 461
             For i = 0 To 0
-                Start_Addr = (i * 25) + Bit_Offset
+                Start_Addr = (i * 25) + Base_Addr
                 outBuf(Start_Addr + 0) = 0
             Next
-            Bit_Offset = 711
+            Base_Addr = 711
             For i = 0 To 0
-                Start_Addr = (i * 9) + Bit_Offset
+                Start_Addr = (i * 9) + Base_Addr
                 outBuf(Start_Addr + 0) = 0
             Next
         End If
@@ -966,9 +966,9 @@ ComPortCheck:
         outBuf(800) = (crd.IDCodeTable.IDDelay / 1000) * 32
         outBuf(801) = (crd.IDCodeTable.IDDuration / 1000) * 32
 
-        Bit_Offset = 802
+        Base_Addr = 802
         For i = 0 To 14
-            Start_Addr = (i * 2) + Bit_Offset
+            Start_Addr = (i * 2) + Base_Addr
             ' This inverts the read side: 400 becomes 4000 and is written as 0x0F then 0xA0. A
             ' code whose tenfold exceeds 65535 does not fit the two bytes and throws.
             cde = crd.IDCodeTable.IDCODE(i) * 10
@@ -977,11 +977,11 @@ ComPortCheck:
         Next
 
         'Save The Setup Date and time
-        TDeny = FrmtBasedate()
+        BaseDate = FrmtBasedate()
         ' The number of days from the base date to today goes into bytes 199-200, high byte first;
         ' InBuftoRadioData reads these same bytes as EEDLFW. For example, 16000 days is 0x3E80 and
-        ' stores 62, 128. TDeny is parsed from FrmtBasedate's string in the current culture.
-        ts = CLng(Today.ToOADate()) - CLng(TDeny.ToOADate())
+        ' stores 62, 128. BaseDate is parsed from FrmtBasedate's string in the current culture.
+        ts = CLng(Today.ToOADate()) - CLng(BaseDate.ToOADate())
         outBuf(199) = (ts \ 256) And &HFF
         outBuf(200) = ts And &HFF
 
@@ -989,9 +989,9 @@ ComPortCheck:
         Try
             ' The same day count is written again to bytes 95-96. These lie inside the channel
             ' block copied above and inside a range OKtoWriteHere rejects, so they are not sent.
-            TDeny = FrmtBasedate()
-            TOlderThan = Date.Today
-            ts = TOlderThan.ToOADate() - TDeny.ToOADate()
+            BaseDate = FrmtBasedate()
+            ThisDay = Date.Today
+            ts = ThisDay.ToOADate() - BaseDate.ToOADate()
             outBuf(95) = (ts \ 256) And &HFF
             outBuf(96) = ts And &HFF
         Catch ex As Exception
@@ -1120,12 +1120,12 @@ Check_Port:
         If ncnt = 0 And count <> 0 Then
             Exit Function
         End If
-        ' buf is one element longer than the bytes read. ByteBuffer2 receives every byte read,
+        ' buf is one element longer than the bytes read. ByteBuffer receives every byte read,
         ' while Echo takes only the first count.
         Dim buf(ncnt) As Byte
-        ByteBuffer2 = New Byte(ncnt) {}
+        ByteBuffer = New Byte(ncnt) {}
         frmMain.SerialPort1.Read(buf, 0, ncnt)
-        ByteBuffer2 = buf
+        ByteBuffer = buf
         ' A reply shorter than count leaves Echo empty and Rsp unchanged.
         If ncnt < count Then Exit Function
         Echo = Chr(buf(0))
@@ -1177,10 +1177,10 @@ Check_Port:
                 Diff += ncnt
                 Displaynum = CInt((Diff / count) * 100)
                 If Displaynum > 100 Then Displaynum = 100
-                ' Chunks are appended to ByteBuffer2 in arrival order, and Echo later skips its
+                ' Chunks are appended to ByteBuffer in arrival order, and Echo later skips its
                 ' first two bytes.
-                ReDim Preserve ByteBuffer2(Diff)
-                Array.Copy(bytebuf, 0, ByteBuffer2, Diff - ncnt, ncnt)
+                ReDim Preserve ByteBuffer(Diff)
+                Array.Copy(bytebuf, 0, ByteBuffer, Diff - ncnt, ncnt)
             End If
         Loop Until Diff >= count Or ctimer > otimer + waittime
 
@@ -1193,8 +1193,8 @@ Check_Port:
         End If
 
         Echo = ""
-        For indx = 2 To ByteBuffer2.Length - 1
-            Echo = Echo & Chr(ByteBuffer2(indx))
+        For indx = 2 To ByteBuffer.Length - 1
+            Echo = Echo & Chr(ByteBuffer(indx))
         Next indx
         Rsp = Echo
         Exit Sub
@@ -1237,8 +1237,8 @@ Check_Port:
                 ReDim bytebuf(ncnt)
                 frmMain.SerialPort1.Read(bytebuf, 0, ncnt)
                 Diff += ncnt
-                ReDim Preserve ByteBuffer2(Diff)
-                Array.Copy(bytebuf, 0, ByteBuffer2, Diff - ncnt, ncnt)
+                ReDim Preserve ByteBuffer(Diff)
+                Array.Copy(bytebuf, 0, ByteBuffer, Diff - ncnt, ncnt)
             End If
         Loop Until Diff >= count Or ctimer > otimer + waittime
         If ncnt = 0 And count <> 0 Then

@@ -9,13 +9,13 @@ Public Class DetectUSB
         ' cable is found.
         Globals.CurrComPort = 0
         Do While (Globals.CurrComPort = 0)
-            Call FindPorts2()
+            Call ScanPorts()
         Loop
         If Globals.CurrComPort > 0 Then
             RaiseEvent FoundUSB()
         End If
     End Sub
-    Private Function FindPorts2() As Boolean
+    Private Function ScanPorts() As Boolean
 
         Dim usbquery As New System.Management.ManagementObjectSearcher("Select * from Win32_USBControllerDevice")
         Dim usbdevice As System.Management.ManagementObject

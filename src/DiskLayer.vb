@@ -98,18 +98,18 @@ writeDatafail:
 
             FileSystem.FileOpen(ifn, path, OpenMode.Binary, OpenAccess.Read)
 
-            FileSystem.FileGet(ifn, SourceRadio2)
+            FileSystem.FileGet(ifn, SourceRadio)
 
             ' Only the first 1024 bytes come from the file. The rest of the 65537-byte buffer
             ' stays zero.
             For i = 0 To 1023
-                LocalBuf(i) = SourceRadio2.Buf(i)
+                LocalBuf(i) = SourceRadio.Buf(i)
             Next
 
-            FileType = SourceRadio2.RadioType
-            FileModel = SourceRadio2.ModelName
+            FileType = SourceRadio.RadioType
+            FileModel = SourceRadio.ModelName
             FileModel = RTrim(FileModel)
-            FileRev = SourceRadio2.fwrev
+            FileRev = SourceRadio.fwrev
 
             FileSystem.FileClose(ifn)
 
@@ -201,22 +201,22 @@ readDatafail:
 #Region "Audio Files"
 
     Public Function SaveAudioFileName() As String
-        Dim RegExpress As New System.Windows.Forms.SaveFileDialog
+        Dim SaveDialog As New System.Windows.Forms.SaveFileDialog
 
         SaveAudioFileName = ""
-        RegExpress.Filter = "Digital Audio Files (*.snd)|*.snd"
-        RegExpress.FilterIndex = 2
+        SaveDialog.Filter = "Digital Audio Files (*.snd)|*.snd"
+        SaveDialog.FilterIndex = 2
 
         If SNDFileLocation = "" Then
-            RegExpress.InitialDirectory = Application.StartupPath
+            SaveDialog.InitialDirectory = Application.StartupPath
         Else
-            RegExpress.InitialDirectory = SNDFileLocation
+            SaveDialog.InitialDirectory = SNDFileLocation
         End If
 
-        If RegExpress.ShowDialog = Windows.Forms.DialogResult.OK Then
-            SaveAudioFileName = RegExpress.FileName
+        If SaveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            SaveAudioFileName = SaveDialog.FileName
             ' Remembers the folder so the next save dialog opens there.
-            SNDFileLocation = Mid(RegExpress.FileName, 1, Len(RegExpress.FileName) - Len(Path.GetFileName(RegExpress.FileName)) - 1)
+            SNDFileLocation = Mid(SaveDialog.FileName, 1, Len(SaveDialog.FileName) - Len(Path.GetFileName(SaveDialog.FileName)) - 1)
         End If
 
     End Function
@@ -252,8 +252,8 @@ readDatafail:
         AudioData.FileID = "RRAD1"
         AudioData.MessagesEnabled = RadioData.MessageData.MessagesEnabled
         ' BufLen is stored so a reader knows how many audio bytes follow.
-        AudioData.BufLen = ByteBuffer2.Length
-        AudioData.Buf = ByteBuffer2
+        AudioData.BufLen = ByteBuffer.Length
+        AudioData.Buf = ByteBuffer
 
         FileSystem.FilePut(ifn, AudioData)
         FileSystem.FileClose(ifn)

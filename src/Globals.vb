@@ -70,7 +70,7 @@ Module Globals
     End Structure
 
     Public DestRadio As t_RadioFile = New t_RadioFile With {.Future = New Byte(12) {}, .Buf = New Byte(1023) {}}
-    Public SourceRadio2 As t_RadioFile
+    Public SourceRadio As t_RadioFile
     Public openFileDialog1 As New OpenFileDialog
     Public SaveFileDialog1 As New SaveFileDialog
     Public open_FW_FileDialog As New OpenFileDialog
@@ -80,7 +80,7 @@ Module Globals
     Public Audio_File_Name As String = ""
     Public WavFileLocation As String = ""
     Public SNDFileLocation As String = ""
-    Public ByteBuffer2() As Byte
+    Public ByteBuffer() As Byte
     Public AudioBuffer() As Byte
     Public AudioData As t_AudioFile
     Public AUD_Dnld_Time As Double

@@ -502,7 +502,7 @@ End Structure
     ''' <summary>
     ''' Returns the position of Index in the band's frequency table as a number, not a string.
     ''' </summary>
-    Public Function TableFreqStr(ByVal Index As Integer) As Integer
+    Public Function TableFreqIndex(ByVal Index As Integer) As Integer
         Dim FreqStr As String = ""
         Dim FreqSelected As Integer
         If VHFmodel = True Then

@@ -10,7 +10,7 @@ Public Class diaDotSndSave
         Me.Close()
     End Sub
 
-    Private Sub cmdVoiceAlrt_Click(sender As Object, e As EventArgs) Handles cmdSenDetOn.Click, cmdSenDetOff.Click, cmdAll.Click
+    Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSenDetOn.Click, cmdSenDetOff.Click, cmdAll.Click
         Dim cmd As String
         Dim dwRec As Long
         Dim iSize As Integer

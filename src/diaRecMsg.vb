@@ -132,13 +132,13 @@ Public Class diaRecMsg
             If RecordMicStarted Then
                 RecordErrorTimer = 0
                 '--- Get the binary data from the com port
-                ReDim ByteBuffer2(RecBytes)
+                ReDim ByteBuffer(RecBytes)
 
                 '--- Read the binary data from the serial port
-                frmMain.SerialPort1.Read(ByteBuffer2, 0, RecBytes)
-                Echo = Chr(ByteBuffer2(0))
+                frmMain.SerialPort1.Read(ByteBuffer, 0, RecBytes)
+                Echo = Chr(ByteBuffer(0))
                 For lReturnedByte = 1 To RecBytes - 1
-                    Echo = Echo + Chr(ByteBuffer2(lReturnedByte))
+                    Echo = Echo + Chr(ByteBuffer(lReturnedByte))
                 Next lReturnedByte
                 ' "0" is tested before "1", so a reply holding both ends the recording.
                 If InStr(Echo, "0") > 0 Then

@@ -401,7 +401,7 @@ ErrorRoutine:
         Dim checkstr As String
         Dim thispos As Integer
         Dim Newfreq, TempFreq As Double
-        Dim tMitteMHzBC, tChanSpaceBC, DeltaMitte, DeltaTone As Long
+        Dim tMitteMHzBC, tChanSpaceBC, DeltaMitte, DeltaChanSpace As Long
 
         sender.MaxLength = MyLength
         ' Dash placeholders count as 0 for the numeric check only; the text itself is reformatted
@@ -441,9 +441,9 @@ ErrorRoutine:
                 ' CLng rounds, so sub-hertz floating error from multiplying by 1,000,000 does not
                 ' count as off-grid.
                 DeltaMitte = CLng(Math.Abs(TempFreq - (tMitteMHzBC * 3125&)))
-                DeltaTone = CLng(Math.Abs(TempFreq - (tChanSpaceBC * 2500&)))
+                DeltaChanSpace = CLng(Math.Abs(TempFreq - (tChanSpaceBC * 2500&)))
 
-                If DeltaTone = 0 Then 'Freq entered is 2.5 kHz divisable..good enough
+                If DeltaChanSpace = 0 Then 'Freq entered is 2.5 kHz divisable..good enough
                     sender.Text = Format(Val(sender.Text), "###.000000")
                 ElseIf DeltaMitte = 0 Then 'Freq is 3.125 kHz divisable....good enough
                     If Narr_3125_Model Then
@@ -462,9 +462,9 @@ ErrorRoutine:
                 ' UHF uses a 6.25 kHz grid instead of 2.5 kHz, with the same 3.125 kHz fallback.
                 tChanSpaceBC = ((TempFreq + 3125.0#) \ 6250&)
                 DeltaMitte = CLng(Math.Abs(TempFreq - (tMitteMHzBC * 3125&)))
-                DeltaTone = CLng(Math.Abs(TempFreq - (tChanSpaceBC * 6250&)))
+                DeltaChanSpace = CLng(Math.Abs(TempFreq - (tChanSpaceBC * 6250&)))
 
-                If DeltaTone = 0 Then
+                If DeltaChanSpace = 0 Then
                     'Freq entered is 6.25 kHz divisable..good enough
                     sender.Text = Format(Val(sender.Text), "###.000000")
                 ElseIf DeltaMitte = 0 Then

@@ -10,7 +10,7 @@ Partial Friend Class frmConvChnl
     ''' Fills the squelch list for the model, reads the hardware frequency limits, shows the form,
     ''' then loads the stored channel or applies defaults for a new one.
     ''' </summary>
-    Public Sub EditConvChnlData(ByRef WhichSystem As Short, ByRef Default_Renamed As Boolean)
+    Public Sub EditConvChnlData(ByRef WhichSystem As Short, ByRef NewChannel As Boolean)
 
         frmMain.pnlStatus.Visible = False
 
@@ -19,16 +19,16 @@ Partial Friend Class frmConvChnl
         Me.lblModel.Text = "Model:  " & ModelDescription
         Me.lblCustID.Text = "Customer ID:  " & Temp_RadioData.UserPrefs.EECust
 
-        Dim index1, ichttt As Short
+        Dim index1, SquelchCount As Short
         If NXDN_model = True Or DMR_model = True Then
-            ichttt = 16
+            SquelchCount = 16
         Else
-            ichttt = 8
+            SquelchCount = 8
         End If
         Me.cmbSquelch.Items.Clear()
         ' Entries start at -10 on DMR radios and at -2 otherwise; 16 entries for NXDN or DMR, 8
         ' for the rest. Only the index is saved, so these offsets are display-only.
-        For index1 = 0 To ichttt - 1
+        For index1 = 0 To SquelchCount - 1
             If DMR_model = True Then
                 cmbSquelch.Items.Add(CStr(index1 - 10))
             Else
@@ -37,10 +37,10 @@ Partial Friend Class frmConvChnl
         Next
 
         ' Bytes 0 and 1 both zero mean no receive frequency is stored. The channel is then treated
-        ' as new, and the caller sees Default_Renamed set through ByRef.
+        ' as new, and the caller sees NewChannel set through ByRef.
         If Temp_RadioData.ChanStruct(SP, 0) = 0 And Temp_RadioData.ChanStruct(SP, 1) = 0 Then
             ' new channel setup
-            Default_Renamed = True
+            NewChannel = True
         Else
             SetFrequencyTable()
         End If
@@ -53,7 +53,7 @@ Partial Friend Class frmConvChnl
 
         Me.Show()
         ' loading is True only while LoadConvData runs and while focus moves to cmdDone.
-        If Not Default_Renamed Then
+        If Not NewChannel Then
             loading = True
             LoadConvData()
             loading = False

@@ -795,12 +795,12 @@ Partial Public Class frmMain
     Private Sub rtbTerminal_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles rtbTerminal.KeyPress
         Dim i As Integer
         e.Handled = True
-        ByteBuffer2 = Nothing
+        ByteBuffer = Nothing
         SendChar(e.KeyChar, 2, 1, Echo)
-        If ByteBuffer2 IsNot Nothing Then
+        If ByteBuffer IsNot Nothing Then
             ' The buffer holds one element past the bytes read.
-            For i = 0 To ByteBuffer2.Length - 2
-                rtbTerminal.AppendText(Chr(ByteBuffer2(i)))
+            For i = 0 To ByteBuffer.Length - 2
+                rtbTerminal.AppendText(Chr(ByteBuffer(i)))
             Next
         End If
         Cursor = Cursors.Default
@@ -836,7 +836,7 @@ Partial Public Class frmMain
         If Val(Digits) = 0 Then
             Lines.Add("Frequency:  none")
         ElseIf Strings.Left(Digits, 1) = "0" Then
-            Lines.Add("Frequency:  " & FormatFreq(RadioData.FreqTable(TableFreqStr(Val(Digits)))) & " MHz")
+            Lines.Add("Frequency:  " & FormatFreq(RadioData.FreqTable(TableFreqIndex(Val(Digits)))) & " MHz")
         Else
             Lines.Add("Frequency:  " & freqToStr(RadioData.ChanStruct(0, 0) * 256I + RadioData.ChanStruct(0, 1), VHFmodel) & " MHz")
         End If

@@ -8,7 +8,7 @@ Friend Class frmReadOnlyHidden
 		lblCustID.Text = "Customer ID:  " & RadioData.UserPrefs.EECust
 	End Sub
     Private Function CommitROHData() As Boolean
-        On Error GoTo L0
+        On Error GoTo CommitROHDataError
 
         ' A password LoadROHData kept hidden stays as it is unless a new one is typed. A failure
         ' after this line leaves the new password written while the finger code stays unchanged.
@@ -16,7 +16,7 @@ Friend Class frmReadOnlyHidden
         RadioData.Hidden.FINGER = Trim(rtbFinger.Text)
         CurrFingerCode = RadioData.Hidden.FINGER
         Return True
-L0:
+CommitROHDataError:
 		Return False
     End Function
 	Private Function LoadROHData() As Boolean
