@@ -507,7 +507,7 @@ End Structure
         Dim FreqSelected As Integer
         If VHFmodel = True Then
             For FreqSelected = 0 To VHF_Freq_Table.Count - 1
-                If Val(Index) = VHF_Freq_Table(FreqSelected) Then
+                If Index = VHF_Freq_Table(FreqSelected) Then
                     Exit For
                 End If
             Next
@@ -520,7 +520,7 @@ End Structure
             End If
         Else
             For FreqSelected = 0 To UHF_Freq_Table.Count - 1
-                If Val(Index) = UHF_Freq_Table(FreqSelected) Then
+                If Index = UHF_Freq_Table(FreqSelected) Then
                     Exit For
                 End If
             Next

@@ -337,12 +337,12 @@ Partial Friend Class frmConvChnl
             ' A tone of Nothing (zero) is skipped instead of being divided into 3,000,000.
             If Temp_RadioData.PrimaryInfo(currentindex).Tone1 <> Nothing Then
                 ' This turns the stored whole number back into a frequency, e.g. 3000 gives 1000.
-                rtbDecode1stTone.Text = Math.Round(CDbl(3000000 / Temp_RadioData.PrimaryInfo(currentindex).Tone1), 1)
+                rtbDecode1stTone.Text = Math.Round(3000000 / Temp_RadioData.PrimaryInfo(currentindex).Tone1, 1)
                 CompareMinMax2(rtbDecode1stTone)
             End If
             ' the second primary tone selection
             If Temp_RadioData.PrimaryInfo(currentindex).Tone2 <> Nothing Then
-                rtbDecode2ndTone.Text = Math.Round(CDbl(3000000 / Temp_RadioData.PrimaryInfo(currentindex).Tone2), 1)
+                rtbDecode2ndTone.Text = Math.Round(3000000 / Temp_RadioData.PrimaryInfo(currentindex).Tone2, 1)
                 CompareMinMax2(rtbDecode2ndTone)
             End If
             ' duration 1

@@ -41,7 +41,7 @@ Partial Friend Class frmConvChnl
         Else
             strfwversion = fwrev
         End If
-        If CDbl(strfwversion) >= CDbl("46.04") Then
+        If CDbl(strfwversion) >= 46.04 Then
             chkDecodeNoDeEmphisis.Visible = True
         Else
             chkDecodeNoDeEmphisis.Visible = False
@@ -173,7 +173,7 @@ Partial Friend Class frmConvChnl
                 cmbTwoToneTable_Click(cmbTwoToneTable, New System.EventArgs())
             Case 16 '2-tone decode
                 rb2Tone.Checked = True
-                cmbTwoToneTable.SelectedIndex = CInt(Temp_RadioData.PrimaryInfo(SP).DecodeTableNumber)
+                cmbTwoToneTable.SelectedIndex = Temp_RadioData.PrimaryInfo(SP).DecodeTableNumber
 
                 temp1 = ""
                 If chkAllCall.Checked = True Then
@@ -237,7 +237,7 @@ Partial Friend Class frmConvChnl
                 cmbTwoToneTable_Click(cmbTwoToneTable, New System.EventArgs())
 
                 ' The de-emphasis option is cleared and locked on firmware before 46.04.
-                If CDbl(strfwversion) >= CDbl("46.04") Then
+                If CDbl(strfwversion) >= 46.04 Then
                     chkDecodeNoDeEmphisis.Checked = Temp_RadioData.PrimaryInfo(SP).DecodeNoDeEmphsis
                     chkDecodeNoDeEmphisis.Enabled = True
                 Else
@@ -384,9 +384,9 @@ ErrorRoutine:
         For i = 0 To 8
             Dim tone1a, tone1b, tone2a, tone2b As String
 
-            tone1a = "    " & FormatNumber(Math.Round(CDbl(Temp_RadioData.TwoToneTable(i).Tone1), 1), 1) & " Hz"
+            tone1a = "    " & FormatNumber(Math.Round(Temp_RadioData.TwoToneTable(i).Tone1, 1), 1) & " Hz"
             tone1b = "  " & CStr(Math.Round((Temp_RadioData.TwoToneTable(i).Duration1) / 32.0#, 2)) & " Sec"
-            tone2a = "    " & FormatNumber(Math.Round(CDbl(Temp_RadioData.TwoToneTable(i).Tone2), 1), 1) & " Hz"
+            tone2a = "    " & FormatNumber(Math.Round(Temp_RadioData.TwoToneTable(i).Tone2, 1), 1) & " Hz"
             tone2b = "  " & CStr(Math.Round((Temp_RadioData.TwoToneTable(i).Duration2) / 32.0#, 2)) & " Sec"
             ' Presets 0 to 8 are listed as 91 to 99 after "custom" at index 0, so a stored
             ' DecodeTableNumber of 0 selects custom.

@@ -246,7 +246,7 @@ OOPS:
                 If Val(rtbDecodeAllCallDur.Text) > 7.96 Then
                     ' Durations are stored multiplied by 32, capped at 7.96; the cap gives 254.72,
                     ' under 256.
-                    Temp_RadioData.PrimaryInfo(SP).DurationAll = CSng("7.96") * 32
+                    Temp_RadioData.PrimaryInfo(SP).DurationAll = 7.96 * 32
                 Else
                     Temp_RadioData.PrimaryInfo(SP).DurationAll = (CDbl(rtbDecodeAllCallDur.Text)) * 32
                 End If
@@ -264,7 +264,7 @@ OOPS:
             End If
             If rtbDecode1stDur.Text <> "" Then
                 If Val(rtbDecode1stDur.Text) > 7.96 Then
-                    Temp_RadioData.PrimaryInfo(SP).Duration1 = CSng("7.96") * 32
+                    Temp_RadioData.PrimaryInfo(SP).Duration1 = 7.96 * 32
                 Else
                     Temp_RadioData.PrimaryInfo(SP).Duration1 = CDbl(rtbDecode1stDur.Text) * 32
                 End If
@@ -282,7 +282,7 @@ OOPS:
             End If
             If rtbDecode2ndDur.Text <> "" Then
                 If Val(rtbDecode2ndDur.Text) > 7.96 Then
-                    Temp_RadioData.PrimaryInfo(SP).Duration2 = CSng("7.96") * 32
+                    Temp_RadioData.PrimaryInfo(SP).Duration2 = 7.96 * 32
                 Else
                     Temp_RadioData.PrimaryInfo(SP).Duration2 = CDbl(rtbDecode2ndDur.Text) * 32
                 End If
@@ -350,7 +350,7 @@ OOPS:
                 Else
                     ' With Group Call off, the group digit count is cleared as well as the flag.
                     Temp_RadioData.PrimaryInfo(SP).GroupCall = False
-                    Temp_RadioData.ANIList(SP).DTMF_Group_NumDigits = CByte(0)
+                    Temp_RadioData.ANIList(SP).DTMF_Group_NumDigits = 0
                 End If
 
                 ' All Call
@@ -381,7 +381,7 @@ OOPS:
                     End If
                 Else
                     Temp_RadioData.PrimaryInfo(SP).AllCall = False
-                    Temp_RadioData.ANIList(SP).DTMF_All_NumDigits = CByte(0)
+                    Temp_RadioData.ANIList(SP).DTMF_All_NumDigits = 0
                 End If
             ElseIf rbSelcall.Checked Then
                 Temp_RadioData.UserPrefs.InbandSignal = 48
@@ -468,7 +468,7 @@ OOPS:
                     End If
                 Else
                     Temp_RadioData.PrimaryInfo(SP).AllCall = False
-                    Temp_RadioData.ANIList(SP).DTMF_All_NumDigits = CByte(0)
+                    Temp_RadioData.ANIList(SP).DTMF_All_NumDigits = 0
                 End If
             Else
                 Temp_RadioData.UserPrefs.InbandSignal = 0

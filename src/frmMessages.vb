@@ -506,8 +506,7 @@ LoadMessageFormDataError:
 
         'Save the enable message
         valrng = 2
-        ' rsp is a String, so it gets "1".
-        rsp = CInt(1)
+        rsp = "1"
 
         Call TuningComm.SendCommandToRadio(msg, valrng, rsp, 6)
 
