@@ -13,17 +13,12 @@ Module Comm
     Public inbuf(0 To 65536) As Byte 'Global buffer to save radio memory
     Public outBuf(0 To 65536) As Byte 'Global buffer to save radio memory
     Public Echo As String
-    Public Echo2 As String
     Public outBufCtr As Integer
 
     Public Function readCurrRadioData() As Boolean
         'Reads The Whole Data From the Radio
         'Converts it from Byte data to Words
         'Moves to Working Radio Data (RadioData), so it can be used by the program
-        Dim i As Integer
-        Dim j As Integer
-        Dim sum As Integer
-
 
         readCurrRadioData = ListenForAllData()
         If readCurrRadioData = False Then Exit Function
@@ -36,10 +31,6 @@ Module Comm
         'Reads The Whole Data From the Disk
         'Converts it from Byte data to Words
         'Moves to Working Radio Data (RadioData), so it can be used by the program
-
-        Dim i As Integer
-        Dim j As Integer
-        Dim sum As Integer
 
         RecallRadioData = DiskLayer.readRadioData()
         If RecallRadioData = False Then Exit Function
@@ -54,7 +45,6 @@ Module Comm
     ''' holds after it closes.
     ''' </summary>
     Public Function CheckPassword() As Boolean
-        Dim odata As String
         PWPPassed = False
         CheckPassword = PWPPassed
 
@@ -80,7 +70,6 @@ Module Comm
     ''' </summary>
     Public Function PingRadio() As Boolean
         'ping radio at COM port set up to configure mode
-        Dim odata, odata2 As String
         Dim tries As Int16 = 0
         Dim Errcnt As Int16 = 0
         Dim Timeout As Single
@@ -138,9 +127,8 @@ Radio_In_Loader:
     ''' "Unrecognized" and mem_map_id 0, and OKtoWriteHere treats map 0 as entirely read-only.
     ''' </summary>
     Public Function ListenForModel(ByRef RType As Byte, ByRef Name As String, ByRef Rev As Single, ByRef mem_map_id As Int16) As Boolean
-        Dim RadioID, i, vers, j As Int16
-        Dim Radio_Response_Data, strRev As String
-        Dim OKtoFlash As Boolean = False
+        Dim RadioID, i As Int16
+        Dim strRev As String
         ListenForModel = False
 
         mem_map_id = 0
@@ -181,8 +169,8 @@ Radio_In_Loader:
 
     Public Function ListenForPSWD() As Boolean
         'This function retrieves the password from the radio and stores it in RadioData.
-        Dim Radio_Response_Data As String = "", odata As String
-        Dim bytval As Byte, i As Integer
+        Dim Radio_Response_Data As String = ""
+        Dim bytval As Byte
 
         ' The reads start at 187, 189, 191, 193 and 195. Each returns two bytes as hex at
         ' characters 4-5 and 6-7, and the last read uses only its first byte, giving the same nine
@@ -218,21 +206,15 @@ Radio_In_Loader:
     ''' Returns True only when the full image arrived and its checksum matches.
     ''' </summary>
     Public Function ListenForAllData() As Boolean
-        Dim odata, odata2 As String
-        Dim asok_byte As String = ""
         Dim crcbyte As Integer = 0
         Dim chksum As Int16
         Dim i As Integer
-        Dim pc As Int16 = 0
-        Dim rbytes As Int16 = 0
 
         ListenForAllData = False
 
         UpdateStatusBarText("Reading Radio", "Reading Data from Radio...")
 
         SendCommandToRadio("*08", EepromBytes + 5, Echo, 6)
-        pc += 1
-        Echo2 = ""
         ' A reply under 1029 characters returns False before inbuf is touched.
         If Len(Echo) < 1029 Then
             ListenForAllData = False            'Incomplete download...
@@ -242,8 +224,6 @@ Radio_In_Loader:
         ' header, and the checksum byte follows the last data byte.
         For i = 0 To EepromBytes - 1
             inbuf(i) = Asc(Mid(Echo, i + 3, 1)) 'streams in memory
-            Echo2 = Echo2 & Asc(Mid(Echo, i + 3, 1))
-            asok_byte = asok_byte & " " & formattedHex(Asc(Mid(Echo, i + 3, 1)), 2)
             crcbyte += inbuf(i)
         Next
         chksum = Asc(Mid(Echo, EepromBytes + 3, 1))
@@ -267,11 +247,7 @@ Radio_In_Loader:
     Public Function ProgramRadio(ByRef crd As t_Radio, ByRef RType As Byte, ByRef Name As String, ByRef Rev As Single, ByRef mem_map_id As Int16) As Boolean
         'Converts the Working Radio Data(RadioData) (converting bytes to words)
         'And then  downloading it memory.
-        Dim i As Integer
-        Dim audiodat() As String
-        Dim vflag As Boolean
         Dim h1 As String
-        Dim pwd As String
 
         UpdateStatusBarText("Programming Radio", "Sending Current Data to Radio...")
         SetStatusBar()
@@ -435,20 +411,12 @@ ComPortCheck:
     Function InBuftoRadioData(ByRef crd As t_Radio, ByRef inbuf() As Byte) As Boolean
         Dim i As Integer
         Dim j As Integer
-        Dim x As Integer
-        Dim k As Integer
-        Dim m As Integer
-        Dim strtext As String
         Dim flg As Boolean
         Dim cde As Integer
         Dim cde2 As Integer
         Dim cFreq As Single
         Dim cde3 As Integer
         Dim CdeNumber As Byte
-        Dim cde3Out As Boolean
-        Dim ee_lst As String
-        Dim ee_lst_num As Int16
-        Dim ee_new_string As String
 
         InBuftoRadioData = False
 
@@ -769,21 +737,10 @@ ComPortCheck:
     ''' </summary>
     Public Function RadioDataToOutbuf(ByRef crd As t_Radio, ByRef RType As Byte, ByRef Name As String, ByRef Rev As Single, ByRef mem_map_id As Int16) As Boolean 'this just takes radiodata t-type and puts it into outbuf
         Dim i, j As Integer
-        Dim flg As Boolean
-        Dim cFreq As Single
         Dim cde As Integer
-        Dim depsource, UHFDEVTX, VHFDEVTX, UHFDEVRX, VHFDEVRX, UHFLOWVOLLMT, UHFHIGHVOLLMT, VHFLOWVOLLMT, VHFHIGHVOLLMT, Master_VOLOff_lmt As Int16
-        Dim BaseDate, ThisDay As DateTime
+        Dim BaseDate As DateTime
         Dim ts As Integer
-        Dim strNum As String
-        Dim FLTMP As Int16
-        Dim bc As Int16
-        Dim ret As Boolean
-        Dim EPSNu As Int16
-        Dim Cde3, Cde4 As Int16
-        Dim Control_Byte As Int16
 
-        ret = True
         ' Start from the last image read or loaded, so every byte not assigned below goes back
         ' unchanged, including reserved and read-only areas. Both arrays run 0 To 65536, so this
         ' copies 65537 bytes.
@@ -819,7 +776,7 @@ ComPortCheck:
         outBuf(15) = crd.UserPrefs.BeepVol
         outBuf(16) = crd.UserPrefs.RecordPlayDelay
         outBuf(17) = crd.UserPrefs.RecordPlayRepeats
-        Dim Base_Addr, Start_Addr, Minusone As Int16
+        Dim Base_Addr, Start_Addr As Int16
         For i = 0 To 9
             For j = 0 To 9
                 outBuf(32 + (i * 10) + j) = crd.ChanStruct(i, j)
@@ -855,12 +812,9 @@ ComPortCheck:
         outBuf(197) = Asc(Mid(crd.Hidden.FINGER & "   ", 2, 1))
         outBuf(198) = Asc(Mid(crd.Hidden.FINGER & "   ", 3, 1))
 
-        i = RadioData.UserPrefs.DtmfDel
-        outBuf(861) = i
-        i = RadioData.UserPrefs.DtmfOn
-        outBuf(862) = i
-        i = RadioData.UserPrefs.DtmfOff
-        outBuf(863) = i
+        outBuf(861) = RadioData.UserPrefs.DtmfDel
+        outBuf(862) = RadioData.UserPrefs.DtmfOn
+        outBuf(863) = RadioData.UserPrefs.DtmfOff
 
         '' Does the radio Have A/A Old/A-A Spyder/A+T-A Spyder/2 tone
         If crd.UserPrefs.InbandSignal = &H20 Or crd.UserPrefs.InbandSignal = &H30 Then 'Only DTMF/Fleetsync support...
@@ -990,8 +944,7 @@ ComPortCheck:
             ' The same day count is written again to bytes 95-96. These lie inside the channel
             ' block copied above and inside a range OKtoWriteHere rejects, so they are not sent.
             BaseDate = FrmtBasedate()
-            ThisDay = Date.Today
-            ts = ThisDay.ToOADate() - BaseDate.ToOADate()
+            ts = Date.Today.ToOADate() - BaseDate.ToOADate()
             outBuf(95) = (ts \ 256) And &HFF
             outBuf(96) = ts And &HFF
         Catch ex As Exception
@@ -1085,7 +1038,6 @@ ComPortCheck:
         'Sends commands and waits for data returns after count is reached or after waittime has elapsed.
         Dim ncnt As Integer
         Dim indx As Integer
-        Dim timer_test As Double
         Dim otimer As Double
         Dim ctimer As Double
         Dim ntrys As Int16
@@ -1144,10 +1096,9 @@ ComPortCheck:
 
     Public Sub SendCharAudio(ByVal Out As String, Optional ByVal count As Int32 = 2, Optional ByVal waittime As Int32 = 1, Optional ByRef Rsp As String = "")
         'Sends commands and waits for data returns after count is reached or after waittime has elapsed.
-        Dim ncnt, indx, Displaynum As Integer
+        Dim ncnt, indx As Integer
         Dim otimer As Double
         Dim ctimer As Double
-        Dim ntrys As Int16 = 1
         Dim Diff As Long = 0
 
         Dim bytebuf() As Byte
@@ -1175,8 +1126,6 @@ Check_Port:
                 ReDim bytebuf(ncnt)
                 frmMain.SerialPort1.Read(bytebuf, 0, ncnt)
                 Diff += ncnt
-                Displaynum = CInt((Diff / count) * 100)
-                If Displaynum > 100 Then Displaynum = 100
                 ' Chunks are appended to ByteBuffer in arrival order, and Echo later skips its
                 ' first two bytes.
                 ReDim Preserve ByteBuffer(Diff)
@@ -1206,11 +1155,8 @@ ComPortCheck:
     Public Sub ProgramAudio(ByVal Out As String, Optional ByVal count As Int32 = 2, Optional ByVal waittime As Int32 = 1, Optional ByRef Rsp As String = "")
         'Sends commands and waits for data returns after count is reached or after waittime has elapsed.
         Dim ncnt As Integer
-        Dim ChkNUm As Integer
-        Dim timer_test As Double
         Dim otimer As Double
         Dim ctimer As Double
-        Dim ntrys As Int16 = 1
         Dim Diff As Integer = 0
 
         Dim bytebuf() As Byte
@@ -1250,8 +1196,6 @@ Check_Port:
         'Sends commands and waits for data returns after count is reached or after waittime has elapsed.
         Dim numread As Integer
         Dim indx As Integer
-        Dim input_str As String
-        Dim timer_test As Double
         Dim otimer As Double
         Dim ctimer As Double
         Dim ntrys As Int16 = 1
@@ -1298,8 +1242,8 @@ ComPortCheck:
 
     ' read 32 bytes to buffer
     Private Sub rblock(ByRef faddr As Int32, ByRef fbuf() As Byte)
-        Dim hi, lo, l, blk As Byte
-        Dim llim, i As Byte
+        Dim lo, blk As Byte
+        Dim i As Byte
         Dim Command As String
 
         ' blk selects the 256-byte page and lo the offset within it; 0x1234 gives page 0x12,

@@ -503,7 +503,6 @@ End Structure
     ''' Returns the position of Index in the band's frequency table as a number, not a string.
     ''' </summary>
     Public Function TableFreqIndex(ByVal Index As Integer) As Integer
-        Dim FreqStr As String = ""
         Dim FreqSelected As Integer
         If VHFmodel = True Then
             For FreqSelected = 0 To VHF_Freq_Table.Count - 1

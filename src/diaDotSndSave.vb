@@ -41,7 +41,7 @@ Public Class diaDotSndSave
         End Select
 
         _diaDotSndSave = True
-        TuningComm.SendAudioCommandToRadio("*97" & sender.AccessibleDescription, dwRec, Echo, iSize) 'read from radio
+        TuningComm.SendAudioCommandToRadio(cmd, dwRec, Echo, iSize) 'read from radio
         DiskLayer.SaveAudioFile()
 
         ResetStatusBar()

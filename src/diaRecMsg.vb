@@ -187,7 +187,6 @@ Public Class diaRecMsg
         sCmd = "*60" & RecObject.AccessibleDescription
         bEnd = 5
         SendCommandToRadio(sCmd, bEnd, Echo, 30)
-        byMsgAttributes = Len(Echo)
         Me.Cursor = Cursors.Default
 
         Me.Close()

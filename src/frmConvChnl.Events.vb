@@ -179,13 +179,11 @@ Partial Friend Class frmConvChnl
     Private Function DQCCodeFromIndex(ByRef Index As Short) As Integer
 
         Dim Temp As String
-        Dim i As Integer
 
         Temp = "&O" & Trim(Microsoft.VisualBasic.Right(cmbRxScc.Items.Item(Index), 3))
         ' The "&O" prefix makes CInt read the last three characters of the list item as octal, and
         ' 32768 sets bit 15, e.g. "023" gives 19 + 32768 = 32787.
-        i = 32768 + CInt(Temp)
-        DQCCodeFromIndex = i
+        DQCCodeFromIndex = 32768 + CInt(Temp)
     End Function
 
     Private Sub frmConvChnl_KeyDown(ByVal Sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

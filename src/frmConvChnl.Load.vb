@@ -320,7 +320,7 @@ ErrorRoutine:
     End Sub
 
     Private Sub frmConvChnl_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim temp1, strToolTip As String
+        Dim strToolTip As String
         Dim i As Integer
 
         ' All edits go to Temp_RadioData until cmdDone_Click assigns it back.
@@ -400,7 +400,7 @@ ErrorRoutine:
         Dim fmInput As String = ""
         Dim checkstr As String
         Dim thispos As Integer
-        Dim Newfreq, TempFreq As Double
+        Dim TempFreq As Double
         Dim tMitteMHzBC, tChanSpaceBC, DeltaMitte, DeltaChanSpace As Long
 
         sender.MaxLength = MyLength

@@ -259,8 +259,6 @@ LoadMessageFormDataError:
     End Sub
 
     Function ProgramAudio(ByVal sender As Object, ByVal AudioFilename As String) As Boolean
-        Dim JJ As Integer
-
         ProgramAudio = False
 
         Dim txtailine As String
@@ -284,8 +282,7 @@ LoadMessageFormDataError:
             ' AccessibleDescription carries the message index sent to the radio: "0" all, "1"
             ' switch on, "2" switch off. Changing it in the designer changes the command.
             rtnStatus = "*96" & sender.AccessibleDescription
-            JJ = 1
-            Call SendCommandToRadio(rtnStatus, JJ, Echo, 6)
+            Call SendCommandToRadio(rtnStatus, 1, Echo, 6)
 
             ' Each 16-byte line is logged here with its index, its characters and their decimal
             ' values. A log that cannot be opened is reported, and programming goes on without it.
@@ -312,7 +309,7 @@ LoadMessageFormDataError:
                     If Logging Then Print(1, ii.ToString & "  " & txtailine & "  " & txtvalline & vbCrLf)
                     ' This is the share of the buffer index reached. With 98307 elements and ii =
                     ' 49152 it gives Int(49.99...) = 49.
-                    percentdone = Int(ii / (AudioBuffer.Length - 0) * 100)
+                    percentdone = Int(ii / AudioBuffer.Length * 100)
                     If percentdone > 100 Then percentdone = 100
                     ProgressBar1.Value = percentdone
                     ProgressBar1.Refresh()
@@ -356,8 +353,6 @@ LoadMessageFormDataError:
     End Function
     Function GetAudioFile(ByVal sender As Object, ByVal AudioFilename As String) As Boolean
         Dim read_file As Short
-        Dim reccnt As Byte
-        Dim maxmsgs As Byte
         Dim buflen As Integer
 
         GetAudioFile = False
@@ -386,8 +381,6 @@ LoadMessageFormDataError:
                 FileClose(read_file)
                 Exit Function
             End Try
-            reccnt = AudioData.MessagesRecorded
-            maxmsgs = AudioData.MessagesEnabled
             buflen = AudioData.Buf.Length
             If AudioData.BufLen < buflen Then AudioData.BufLen = buflen + 3
             ' Buttons for a single message ("1" or "2") always use a fixed length of 98306,
