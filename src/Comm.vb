@@ -216,7 +216,7 @@ Radio_In_Loader:
 
         SendCommandToRadio("*08", EepromBytes + 5, Echo, 6)
         ' A reply under 1029 characters returns False before inbuf is touched.
-        If Len(Echo) < 1029 Then
+        If Len(Echo) < EepromBytes + 5 Then
             ListenForAllData = False            'Incomplete download...
             Exit Function
         End If
@@ -265,7 +265,7 @@ Radio_In_Loader:
         SendCommandToRadio("*020000", 2, Echo, 6)
         outBufCtr = 0
         ' Only the first 1024 bytes of outBuf are ever sent.
-        Do Until outBufCtr >= 1024
+        Do Until outBufCtr >= EepromBytes
             If OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id) Then
                 ' Each new 256-byte block needs its own start address. The running sequence is
                 ' ended with CRLF, then "*02" plus a 4-digit hex address is sent; address 512
@@ -298,10 +298,10 @@ Radio_In_Loader:
                 Debug.Print(outBufCtr)
                 ' The scan stops at the next writable address, or at 1024 where the Else branch
                 ' below ends the transfer; a map with no writable address reaches 1024 at once.
-                Do Until outBufCtr >= 1024 OrElse OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id)
+                Do Until outBufCtr >= EepromBytes OrElse OKtoWriteHere(outBufCtr, RType, Name, Rev, mem_map_id)
                     outBufCtr += 1
                 Loop
-                If outBufCtr < 1024 Then
+                If outBufCtr < EepromBytes Then
                     h1 = Right("000" & Hex(outBufCtr), 4)
                     SendCommandToRadio("*02" & h1, 2, Echo, 6)      'ask radio to prepare radio for writting
                 Else
@@ -309,10 +309,10 @@ Radio_In_Loader:
                 End If
             End If
             ' Progress is the address reached out of 1024, so address 512 shows 50.
-            frmMain.ProgressBar1.Value = CInt(Int((outBufCtr / 1024) * 100))
+            frmMain.ProgressBar1.Value = CInt(Int((outBufCtr / EepromBytes) * 100))
         Loop
         ' A bare carriage return closes the write sequence before "*00" is sent.
-        SendChar(Chr(&HD), 2, 1, Echo)      'close writting
+        SendChar(vbCr, 2, 1, Echo)      'close writting
         Sleep(45)
         SendCommandToRadio("*00", 10, Echo, 6)
         ResetStatusBar()
@@ -970,7 +970,7 @@ ComPortCheck:
         If crd.MessageData.LowBatteryMessageEnabled Then outBuf(209) = outBuf(209) Or &H10
         If crd.MessageData.PowerFailMessageEnabled Then outBuf(209) = outBuf(209) Or &H20
         ' Only the first 1024 bytes go to DestRadio.Buf.
-        For i = 0 To 1023
+        For i = 0 To EepromBytes - 1
             DestRadio.Buf(i) = outBuf(i)
         Next
         DestRadio.RadioType = str2num(RType) Or &H80  'The display screen will show this is the current model is different from the destination model

@@ -102,7 +102,7 @@ writeDatafail:
 
             ' Only the first 1024 bytes come from the file. The rest of the 65537-byte buffer
             ' stays zero.
-            For i = 0 To 1023
+            For i = 0 To EepromBytes - 1
                 LocalBuf(i) = SourceRadio.Buf(i)
             Next
 

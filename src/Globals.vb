@@ -55,7 +55,7 @@ Module Globals
         <VBFixedString(20)> Dim ModelName As String
         Dim fwrev As Single
         Dim BufLen As Integer
-        <VBFixedArray(1023)> Dim Buf() As Byte
+        <VBFixedArray(EepromBytes - 1)> Dim Buf() As Byte
     End Structure
 
     ''' <summary>
@@ -69,7 +69,7 @@ Module Globals
         Dim Buf() As Byte
     End Structure
 
-    Public DestRadio As t_RadioFile = New t_RadioFile With {.Future = New Byte(12) {}, .Buf = New Byte(1023) {}}
+    Public DestRadio As t_RadioFile = New t_RadioFile With {.Future = New Byte(12) {}, .Buf = New Byte(EepromBytes - 1) {}}
     Public SourceRadio As t_RadioFile
     Public openFileDialog1 As New OpenFileDialog
     Public SaveFileDialog1 As New SaveFileDialog

@@ -41,7 +41,7 @@ Module TuningComm
         End If
     End Sub
 
-    Public Sub SendInitRadio(Optional ByRef chnl As Byte = 0)
+    Public Sub SendInitRadio(Optional ByRef chnl As Byte = Types.eChnls.Tx)
         Dim DataString As String
         Dim t_str As String
         Dim StepSize As Integer

@@ -84,7 +84,7 @@ Partial Friend Class frmConvChnl
                 EnterFreq(e, sender)
                 ' Enter (13) becomes 0 so it is suppressed below. Any other key is restored to the
                 ' code read before EnterFreq, so a KeyChar set by EnterFreq is discarded.
-                If lngInputEntered = 13 Then
+                If lngInputEntered = Keys.Enter Then
                     lngInputEntered = 0
                 End If
                 e.KeyChar = Chr(lngInputEntered)
