@@ -147,8 +147,6 @@ writeDatafail:
         ModelName = FileModel
         fwrev = FileRev
 
-        Call frmMain.ModelProperties()
-
         If Not frmMain.ModelProperties() Then Return False
 
         Return True

@@ -67,7 +67,6 @@ Module Types
             ReDim DMRPrefs.SlotSelection(0 To 7)
             ReDim DMRPrefs.RepeaterAddress(0 To 7)
             ReDim DMRPrefs.RxSqMode(0 To 7)
-            ReDim DMRPrefs.RxColorCode(0 To 7)
             ReDim DMRPrefs.Replay(0 To 7)
             ReDim DMRPrefs.RecNPlayDelay(0 To 7)
             ReDim DMRPrefs.UnitID(0 To 7)

@@ -48,7 +48,7 @@ Partial Friend Class frmConvChnl
                 sender.SelectionAlignment = System.Windows.Forms.HorizontalAlignment.Center
 
 
-            Case "rtbDecode1stDur", "rtbDecode2ndDur", "rtbDecode1stDur", "rtbDecode2ndDur", "rtbDecodeAllCallDur"
+            Case "rtbDecode1stDur", "rtbDecode2ndDur", "rtbDecodeAllCallDur"
                 ' An empty box stays empty (CommitConvData then keeps the stored duration).
                 If sender.Text = "" Then Exit Select
                 ' Durations are kept in 1/32 second steps, so the entry snaps to the nearest step
@@ -70,7 +70,7 @@ Partial Friend Class frmConvChnl
                 sender.SelectionAlignment = System.Windows.Forms.HorizontalAlignment.Center
 
 
-            Case "rtbDecode1stTone", "rtbDecode2ndTone", "rtbDecodeAllCallTone", "rtbEncode1stTone", "rtbEncode1stTone", "rtbEncode2ndTone"
+            Case "rtbDecode1stTone", "rtbDecode2ndTone", "rtbDecodeAllCallTone", "rtbEncode1stTone", "rtbEncode2ndTone"
                 'test for range
                 If sender.text <> "" Then
                     If Val(sender.Text) = 0 Then
