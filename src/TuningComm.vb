@@ -308,7 +308,7 @@ Module TuningComm
 
 #End Region
 
-#Region " Front End security functions "
+#Region " Defaults and hex formatting "
 
     Public Sub ResetToDefaultData()
         currAlignmentData = DefaultAlignments
